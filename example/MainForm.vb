@@ -1,0 +1,120 @@
+Imports cwPropertiesCtl
+
+''' <summary>
+''' The host's part: it holds the sample revisions, shows one panel at a time on them and handles
+''' the panels' events. Recalculated re-links the model; CloseControl closes the panel.
+''' </summary>
+Public Class MainForm
+   Inherits Form
+
+   Private objRevisions As clsECADRevisions = SampleData.BuildRevisions()
+   Private WithEvents lstPanels As New ListBox With {.Dock = DockStyle.Left, .Width = 170}
+   Private pnlHost As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+   Private lblMessage As New Label With {.Dock = DockStyle.Bottom, .Height = 22}
+
+   Public Sub New()
+      Text = "Property panels example"
+      ClientSize = New Size(720, 600)
+      Controls.Add(pnlHost)
+      Controls.Add(lstPanels)
+      Controls.Add(lblMessage)
+      lstPanels.Items.AddRange(New String() {"Revision", "File info", "Board", "Layer", "Trace", "Pad", "Filled area", "Note", "Via",
+                                             "Plated hole", "Non-plated hole"})
+   End Sub
+
+   Private ReadOnly Property Revision As clsRevision
+      Get
+         Return objRevisions.latest
+      End Get
+   End Property
+
+   Private Sub lstPanels_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstPanels.SelectedIndexChanged
+      If lstPanels.SelectedItem IsNot Nothing Then ShowPanel(lstPanels.SelectedItem.ToString())
+   End Sub
+
+   ''' <summary>
+   ''' Opens the named panel on the first item of its kind.
+   ''' </summary>
+   Public Sub ShowPanel(ByVal name As String)
+      Dim ctl As Control = Nothing
+      Dim loaded As Boolean
+      Select Case name
+         Case "Revision"
+            Dim ctlRev As New ctlRevision
+            AddHandler ctlRev.CloseControl, AddressOf ClosePanel
+            loaded = ctlRev.LoadUDT(Revision)
+            ctl = ctlRev
+         Case "File info"
+            Dim ctlInfo As New ctlFileInfo
+            AddHandler ctlInfo.Recalculated, AddressOf Recalculated
+            AddHandler ctlInfo.CloseControl, AddressOf ClosePanel
+            loaded = ctlInfo.LoadUDT(objRevisions, 3)
+            ctl = ctlInfo
+         Case "Board"
+            Dim ctlBrd As New ctlBoard
+            AddHandler ctlBrd.Recalculated, AddressOf Recalculated
+            AddHandler ctlBrd.CloseControl, AddressOf ClosePanel
+            AddHandler ctlBrd.SendMessage, Sub(text As String, type As Byte) lblMessage.Text = text
+            loaded = ctlBrd.LoadObjECAD(Revision, 0, True, 0)
+            ctl = ctlBrd
+         Case "Layer"
+            Dim ctlLay As New ctlLayer
+            AddHandler ctlLay.Recalculated, AddressOf Recalculated
+            AddHandler ctlLay.CloseControl, AddressOf ClosePanel
+            loaded = ctlLay.LoadUDT(Revision, 0, 0)
+            ctl = ctlLay
+         Case "Trace"
+            Dim ctlTrc As New ctlTrace
+            AddHandler ctlTrc.Recalculated, AddressOf Recalculated
+            AddHandler ctlTrc.CloseControl, AddressOf ClosePanel
+            loaded = ctlTrc.LoadUDT(Revision, 0, 0)
+            ctl = ctlTrc
+         Case "Pad"
+            Dim ctlPd As New ctlPad
+            AddHandler ctlPd.Recalculated, AddressOf Recalculated
+            AddHandler ctlPd.CloseControl, AddressOf ClosePanel
+            loaded = ctlPd.LoadUDT(Revision, 0, 0)
+            ctl = ctlPd
+         Case "Filled area"
+            Dim ctlArea As New ctlFilledArea
+            AddHandler ctlArea.Recalculated, AddressOf Recalculated
+            AddHandler ctlArea.CloseControl, AddressOf ClosePanel
+            loaded = ctlArea.LoadUDT(Revision, 0, 0)
+            ctl = ctlArea
+         Case "Note"
+            Dim ctlTxt As New ctlText
+            AddHandler ctlTxt.Recalculated, AddressOf Recalculated
+            AddHandler ctlTxt.CloseControl, AddressOf ClosePanel
+            loaded = ctlTxt.LoadUDT(Revision, 0, 0)
+            ctl = ctlTxt
+         Case "Via"
+            Dim ctlV As New ctlVia
+            AddHandler ctlV.Recalculated, AddressOf Recalculated
+            AddHandler ctlV.CloseControl, AddressOf ClosePanel
+            loaded = ctlV.LoadUDT(Revision, 0, 0)
+            ctl = ctlV
+         Case "Plated hole", "Non-plated hole"
+            Dim ctlHl As New ctlHole
+            AddHandler ctlHl.Recalculated, AddressOf Recalculated
+            AddHandler ctlHl.CloseControl, AddressOf ClosePanel
+            AddHandler ctlHl.UpdateHoleName, AddressOf Recalculated
+            loaded = ctlHl.LoadUDT(Revision, 0, name = "Plated hole", 0)
+            ctl = ctlHl
+      End Select
+      ClosePanel()
+      If ctl Is Nothing Then Return
+      lblMessage.Text = If(loaded, name, name & ": the panel could not load the item.")
+      pnlHost.Controls.Add(ctl)
+   End Sub
+
+   Private Sub Recalculated()
+      Revision.objECAD.Link()
+   End Sub
+
+   Private Sub ClosePanel()
+      For Each ctl As Control In pnlHost.Controls.Cast(Of Control).ToList()
+         pnlHost.Controls.Remove(ctl)
+         ctl.Dispose()
+      Next
+   End Sub
+End Class
