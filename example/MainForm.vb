@@ -19,7 +19,9 @@ Public Class MainForm
       Controls.Add(lstPanels)
       Controls.Add(lblMessage)
       lstPanels.Items.AddRange(New String() {"Revision", "File info", "Board", "Layer", "Trace", "Pad", "Filled area", "Note", "Via",
-                                             "Plated hole", "Non-plated hole"})
+                                             "Plated hole", "Non-plated hole",
+                                             "Route keepout", "Component keepout", "Component keepin", "Via keepout", "Component group",
+                                             "Other outline", "Instance", "Component"})
    End Sub
 
    Private ReadOnly Property Revision As clsRevision
@@ -100,12 +102,37 @@ Public Class MainForm
             AddHandler ctlHl.UpdateHoleName, AddressOf Recalculated
             loaded = ctlHl.LoadUDT(Revision, 0, name = "Plated hole", 0)
             ctl = ctlHl
+         Case "Route keepout", "Component keepout", "Component keepin", "Via keepout", "Component group", "Other outline"
+            Dim ctlOut As New ctlOutline
+            AddHandler ctlOut.Recalculated, AddressOf Recalculated
+            AddHandler ctlOut.CloseControl, AddressOf ClosePanel
+            loaded = ctlOut.LoadUDT(Revision, OutlineTypes(name), 0, 0)
+            ctl = ctlOut
+         Case "Instance"
+            Dim ctlInst As New ctlInstance
+            AddHandler ctlInst.Recalculated, Sub(refDesChanged As Boolean) Recalculated()
+            AddHandler ctlInst.CloseControl, AddressOf ClosePanel
+            loaded = ctlInst.LoadObjECAD(Revision, 1, 0, True, True, 0)
+            ctl = ctlInst
+         Case "Component"
+            Dim ctlComp As New ctlComponent
+            AddHandler ctlComp.Recalculated, AddressOf Recalculated
+            AddHandler ctlComp.OKButton, AddressOf ClosePanel
+            AddHandler ctlComp.CancelButton, AddressOf ClosePanel
+            ctlComp.SetDisplayMode(ctlComponent.PropDisplayStyle.CircuitWorks_Default)
+            loaded = ctlComp.ShowComponent(Revision.objECAD.Boards(0).Components(1), True)
+            ctl = ctlComp
       End Select
       ClosePanel()
       If ctl Is Nothing Then Return
       lblMessage.Text = If(loaded, name, name & ": the panel could not load the item.")
       pnlHost.Controls.Add(ctl)
    End Sub
+
+   Private Shared ReadOnly OutlineTypes As New Dictionary(Of String, clsBaseComponent.ComponentType) From {
+      {"Route keepout", clsBaseComponent.ComponentType.cmpRouteKeepOut}, {"Component keepout", clsBaseComponent.ComponentType.cmpCompKeepOut},
+      {"Component keepin", clsBaseComponent.ComponentType.cmpCompKeepIn}, {"Via keepout", clsBaseComponent.ComponentType.cmpViaKeepOuts},
+      {"Component group", clsBaseComponent.ComponentType.cmpCompGroup}, {"Other outline", clsBaseComponent.ComponentType.cmpOtherOutline}}
 
    Private Sub Recalculated()
       Revision.objECAD.Link()
