@@ -13,6 +13,13 @@ Public Module TestHelpers
    End Function
 
    ''' <summary>
+   ''' Clicks a control as the mouse would.
+   ''' </summary>
+   Public Sub Click(ByVal ctl As Control)
+      GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ctl, {EventArgs.Empty})
+   End Sub
+
+   ''' <summary>
    ''' Runs action; a modal dialog it opens is answered with result. Returns the dialog's text,
    ''' or Nothing when none opened.
    ''' </summary>
