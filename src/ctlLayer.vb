@@ -58,9 +58,9 @@ Public Class ctlLayer
 
         Dim strName() As String
         ReDim strName(2)
-        strName(0) = cwLanguage.clsLanguage.langStr(949) ' Filtered In
-        strName(1) = cwLanguage.clsLanguage.langStr(1505) ' Filtered Out
-        strName(2) = cwLanguage.clsLanguage.langStr(1506) ' Informational
+        strName(0) = cwLanguage.clsLanguage.langStr(949) ' Informational
+        strName(1) = cwLanguage.clsLanguage.langStr(1505) ' Included
+        strName(2) = cwLanguage.clsLanguage.langStr(1506) ' Excluded
         ' Clearing drops the two designer items before the three translated ones are added.
         ' Without it the indexes used for the type would shift.
         cboType.Items.Clear()
@@ -142,8 +142,8 @@ Public Class ctlLayer
             ' 62. A value beyond ±999999 makes the assignment throw, and LoadUDT returns False.
             numHeight.Value = CType(objLocalLayer.height / ConvFactor, Decimal)
 
-            txtzMin.Text = objRevisionIn.objECAD.LayerZmin(layerNo)
-            txtzMax.Text = objRevisionIn.objECAD.LayerZmax(layerNo)
+            txtzMin.Text = objRevisionIn.objECAD.LayerZmin(layerNo) / ConvFactor
+            txtzMax.Text = objRevisionIn.objECAD.LayerZmax(layerNo) / ConvFactor
 
             ' The index mapping here and in VerifyData must follow the item order built in
             ' TranslateForm.
@@ -179,9 +179,9 @@ Public Class ctlLayer
 
         objRevision.objECAD.Layers(layerNo).name = txtName.Text
 
-        ' The material is written back only when the stored material differs from the text of
-        ' string 421.
-        If objRevision.objECAD.Layers(layerNo).material <> cwLanguage.clsLanguage.langStr(421) Then 'No Layer
+        ' The material is written back only when the box does not show the text of string 421,
+        ' the placeholder for an empty material.
+        If txtMaterial.Text <> cwLanguage.clsLanguage.langStr(421) Then 'No Layer
             objRevision.objECAD.Layers(layerNo).material = txtMaterial.Text
         End If
 
@@ -197,13 +197,13 @@ Public Class ctlLayer
                 objRevision.objECAD.Layers(layerNo).type = cwUDTDEF.clsLayer.layerType.Excluded
 
             Case Else '0 Informational
-                objRevision.objECAD.Layers(layerNo).type = cwUDTDEF.clsLayer.layerType.Included
+                objRevision.objECAD.Layers(layerNo).type = cwUDTDEF.clsLayer.layerType.Informational
 
         End Select
 
         ' The height is read after the layer fields above are written, so it is computed from the
         ' edited layer.
-        txtzMax.Text = objRevision.objECAD.LayerZmax(layerNo)
+        txtzMax.Text = objRevision.objECAD.LayerZmax(layerNo) / ConvFactor
 
         RaiseEvent Recalculated()
 
