@@ -196,6 +196,8 @@ Public Class ctlBoard
             objRevision.objECAD.Boards.Item(0).CADPath = ""
             chkUseExisting.Checked = False
         Else
+            ' The path box is filled first, so that the handler keeps the stored CADPath.
+            txtBoardPath.Text = objRevision.objECAD.Boards.Item(0).CADPath
             chkUseExisting.Checked = True
         End If
         txtBoardPath.Text = objRevision.objECAD.Boards.Item(0).CADPath
