@@ -15,12 +15,14 @@ Public Class clsBaseGeometry
    End Property
 
    ''' <summary>
-   ''' From the lowest to the highest z of all extrusions, read from them each time.
+   ''' From the lowest to the highest z of all extrusions but cuts (kcHole), read from them each
+   ''' time: a cutout adds no height.
    ''' </summary>
    Public ReadOnly Property Height As Double
       Get
-         If nExtrusions = 0 Then Return 0
-         Return Extrusions.Max(Function(e) Math.Max(e.zMin, e.zMax)) - Extrusions.Min(Function(e) Math.Min(e.zMin, e.zMax))
+         Dim objSolids As clsExtrusion() = Extrusions.Where(Function(e) e.ExtrudeType <> clsExtrusion.enmExtrudeType.kcHole).ToArray()
+         If objSolids.Length = 0 Then Return 0
+         Return objSolids.Max(Function(e) Math.Max(e.zMin, e.zMax)) - objSolids.Min(Function(e) Math.Min(e.zMin, e.zMax))
       End Get
    End Property
 
