@@ -77,6 +77,12 @@ Public Module SampleData
       objBoard.PlatedHoles = {New clsHole With {.Name = "PH1", .Shape = objHoleShape(1.0), .AssociatedInstance = objChip.Instances(0), .Instances = {Place(32, 22)}},
                               New clsHole With {.Name = "PH2", .Shape = objHoleShape(0.8), .HoleType = clsHole.enmHoleType.VIA, .Instances = {Place(40, 10)}}}
       objBoard.NonPlatedHoles = {New clsHole With {.Name = "NPH1", .Shape = objHoleShape(3.2), .AssociatedPart = "MOUNT", .HoleOwner = clsHole.enmHoleOwner.MCAD, .Xpos = 4, .Ypos = 36}}
+      objBoard.NonPlatedHoles(0).Shape.Extrusions(0).ExtrudeType = clsExtrusion.enmExtrudeType.ACIS
+      With objBoard.PlatedHoles(0).Instances(0)
+         .EDMDChangeNote = "Moved 2 mm up"
+         .EDMDResponseNote = "Agreed"
+         .Status = clsInstance.InstanceStatus.Accepted
+      End With
 
       objBoard.Notes = {New clsNote With {.Name = "Note", .Text = "Rev 3", .Font = "Arial", .Xpos = 20, .Ypos = 35, .Height = 1.5}}
       objBoard.Pads = {New clsPad With {.Name = "P1", .PadType = clsPad.enmPadType.Pin, .AssPinID = "1", .Shape = Shape(Extrusion(clsExtrusion.enmZdefinition.ABOVELAYER, 0, clsExtrusion.enmZdefinition.ABOVELAYER, 0, 0.02))},

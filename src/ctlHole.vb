@@ -367,9 +367,9 @@ Public Class ctlHole
     End Sub
 
     Private Sub txtCustomName_TextChanged(sender As Object, e As EventArgs) Handles txtCustomName.TextChanged
-        ' Guarded only by objRevision, not by Verify. Name edits do not set DirtyFlag, so reject
+        ' Guarded only by objHole, not by Verify. Name edits do not set DirtyFlag, so reject
         ' does not prompt for a name-only change.
-        If objRevision Is Nothing Then
+        If objHole Is Nothing Then
             Return
         End If
         If txtCustomName.Text IsNot Nothing Then

@@ -267,7 +267,7 @@ Public Class ctlVia
         objRevision.objECAD.Boards(0).Vias(lViaNoIn).Xpos = CDbl(numCptX.Value) * ConvFactor
         objRevision.objECAD.Boards(0).Vias(lViaNoIn).Ypos = CDbl(numCptY.Value) * ConvFactor
 
-        For i As Integer = 0 To objRevision.objECAD.Boards(0).Vias(lViaNoIn).Shape.nExtrusions
+        For i As Integer = 0 To objRevision.objECAD.Boards(0).Vias(lViaNoIn).Shape.nExtrusions - 1
             If i < 2 Then
                 Select Case objRevision.objECAD.Boards(0).Vias(lViaNoIn).Shape.Extrusions(i).ExtrudeType
                     Case clsExtrusion.enmExtrudeType.solid
