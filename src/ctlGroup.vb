@@ -13,6 +13,34 @@ Imports cwLanguage.clsLanguageSupport
 Partial Public Class ctlGroup
    Inherits System.Windows.Forms.UserControl
 
+   Private strUnits As String
+   Private lShowPositionInfo As Boolean
+
+   Public Sub New()
+      InitializeComponent()
+      cwLanguage.clsLanguage.CurrentLanguage = clsOptions.Instance.CurrentLanguage
+      ' A value of 1 means thou; any other value means mm, with a factor of 1.
+      If clsOptions.Instance.DisplayUnits = 1 Then
+         strUnits = cwLanguage.clsLanguage.langStr(1015)
+         ConvFactor = 0.0254
+      Else
+         strUnits = cwLanguage.clsLanguage.langStr(1014)
+         ConvFactor = 1
+      End If
+      lvBackColour = lvComponents.BackColor
+      lvForeColour = lvComponents.ForeColor
+      ' The component and outline headers depend on what LoadObjECAD lists, so they are built there.
+      SetUpNonPlatedHoleHeaders()
+      SetUpPlatedHoleHeaders()
+      SetUpAnnotationHeaders()
+      SetUpPadsHeaders()
+      SetUpFilledAreaHeaders()
+      SetUpViasHeaders()
+      SetUpTracesHeaders()
+      SetUpLayersHeaders()
+      SetUpBoardOutlinesHeaders()
+   End Sub
+
    ''' <summary>
    ''' Fills the tabbed lists from every selected item in objRevisionsIn and returns True, or False
    ''' after showing the error. Each item's nodeType picks its tab, and an unknown nodeType adds
@@ -30,6 +58,7 @@ Partial Public Class ctlGroup
          ' HighlightLastInstance read the values for this call.
          objRevisions = objRevisionsIn
          lShowPositionInfo = ShowPositionInfo
+         SetUpComponentHeaders(lShowPositionInfo)
          lSelectLast = SelectLast
 
          'Clear controls
@@ -216,8 +245,9 @@ Partial Public Class ctlGroup
                   , "OO" _
                   , "UG"
                   If Not tabControl.Contains(tbOutlines) Then tabControl.TabPages.Insert(0, tbOutlines)
+                  SetUpOutlineHeaders(objRevisions.selectedItems(v).nodeType)
+                  Dim objKO As clsKeepout
                   If nCPTID = -1 Then
-                     Dim objKO As clsKeepout
                      If nRevision < 2 Then
                         ' The count is per kind, so "all" lists only keepouts matching this item's
                         ' nodeType, not every keepout on the board.
