@@ -41,7 +41,6 @@ Partial Public Class ctlGroup
                 chkHole = objRevisions.ReturnAsHole(SelectedItemInfo)
                 chkItem = lvNonPlated.Items(i - 1)
                 RefreshHoleInfo(chkItem, chkHole, False)
-                lvNonPlated.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -54,7 +53,6 @@ Partial Public Class ctlGroup
                 chkHole = objRevisions.ReturnAsHole(SelectedItemInfo)
                 chkItem = lvPlated.Items(i - 1)
                 RefreshHoleInfo(chkItem, chkHole, True)
-                lvPlated.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -68,7 +66,6 @@ Partial Public Class ctlGroup
                 chkItem = lvComponents.Items(i - 1)
                 RefreshInstanceInfo(chkItem, chkComponent)
 
-                lvComponents.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -81,7 +78,6 @@ Partial Public Class ctlGroup
                 chkNote = objRevisions.ReturnAsAnnotation(SelectedItemInfo)
                 chkItem = lvAnnotations.Items(i - 1)
                 RefreshAnnotationInfo(chkItem, chkNote)
-                lvAnnotations.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -94,7 +90,6 @@ Partial Public Class ctlGroup
                 chkKeepout = objRevisions.ReturnAsKeepout(SelectedItemInfo)
                 chkItem = lvOutlines.Items(i - 1)
                 RefreshOutlineInfo(chkItem, chkKeepout)
-                lvOutlines.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -107,7 +102,6 @@ Partial Public Class ctlGroup
                 chkPad = objRevisions.ReturnAsPad(SelectedItemInfo)
                 chkItem = lvPads.Items(i - 1)
                 RefreshPadInfo(chkItem, chkPad)
-                lvPads.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -120,7 +114,6 @@ Partial Public Class ctlGroup
                 chkFilledArea = objRevisions.ReturnAsFilledArea(SelectedItemInfo)
                 chkItem = lvFilledAreas.Items(i - 1)
                 RefreshFilledAreasInfo(chkItem, chkFilledArea)
-                lvFilledAreas.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -133,7 +126,6 @@ Partial Public Class ctlGroup
                 chkVia = objRevisions.ReturnAsVia(SelectedItemInfo)
                 chkItem = lvVias.Items(i - 1)
                 RefreshViasInfo(chkItem, chkVia)
-                lvVias.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -146,7 +138,6 @@ Partial Public Class ctlGroup
                 chkTrace = objRevisions.ReturnAsTrace(SelectedItemInfo)
                 chkItem = lvTraces.Items(i - 1)
                 RefreshTracesInfo(chkItem, chkTrace)
-                lvTraces.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -159,7 +150,6 @@ Partial Public Class ctlGroup
                 chkLayer = objRevisions.ReturnAsLayer(SelectedItemInfo)
                 chkItem = lvLayers.Items(i - 1)
                 RefreshLayersInfo(chkItem, chkLayer)
-                lvLayers.Items(i - 1) = chkItem
             Next i
 
         End If
@@ -324,8 +314,8 @@ Partial Public Class ctlGroup
         lvVias.Columns.Add(langStr(1538), -2, HorizontalAlignment.Left)
         lvVias.Columns.Add("X (" & strUnits & ")", -2, HorizontalAlignment.Left)
         lvVias.Columns.Add("Y (" & strUnits & ")", -2, HorizontalAlignment.Left)
-        lvVias.Columns.Add(langStr(1157) & " (" & strUnits & ")", -2, HorizontalAlignment.Left)
         lvVias.Columns.Add(langStr(1158) & " (" & strUnits & ")", -2, HorizontalAlignment.Left)
+        lvVias.Columns.Add(langStr(1157) & " (" & strUnits & ")", -2, HorizontalAlignment.Left)
         lvVias.Columns.Add(langStr(1522) & " (" & strUnits & ")", -2, HorizontalAlignment.Left)
         lvVias.Columns.Add(langStr(1523) & " (" & strUnits & ")", -2, HorizontalAlignment.Left)
         lvVias.Columns.Add(langStr(1520), -2, HorizontalAlignment.Left)

@@ -75,8 +75,9 @@ Partial Public Class ctlGroup
       ' 0.1.
       lvItem.SubItems.Add(objKeepout.Height / ConvFactor)
 
+      ' One cell for the kinds that SetUpOutlineHeaders gives a routing layer or board side column.
       Select Case objKeepout.Type
-         Case clsBaseComponent.ComponentType.ExtrudedTrace, clsBaseComponent.ComponentType.ExtrudedPad
+         Case clsBaseComponent.ComponentType.ExtrudedTrace, clsBaseComponent.ComponentType.ExtrudedPad, clsBaseComponent.ComponentType.cmpRouteKeepIn, clsBaseComponent.ComponentType.cmpRouteKeepOut
 
             Select Case objKeepout.RoutingLayerType
                Case clsKeepout.RoutingLayers.kcALL_LAYERS
@@ -91,7 +92,7 @@ Partial Public Class ctlGroup
                   lvItem.SubItems.Add(langStr(442))
             End Select
 
-         Case clsBaseComponent.ComponentType.Component, clsBaseComponent.ComponentType.Via, clsBaseComponent.ComponentType.Pad
+         Case clsBaseComponent.ComponentType.Component, clsBaseComponent.ComponentType.Via, clsBaseComponent.ComponentType.Pad, clsBaseComponent.ComponentType.cmpCompKeepIn, clsBaseComponent.ComponentType.cmpCompKeepOut, clsBaseComponent.ComponentType.cmpCompGroup, clsBaseComponent.ComponentType.cmpSoldermaskKeepOut, clsBaseComponent.ComponentType.cmpOtherOutline
             ' These types must have at least one instance, because only Instances(0) is read.
             If objKeepout.Instances(0).OnTop Then
                lvItem.SubItems.Add(langStr(409))
