@@ -62,6 +62,8 @@ Public Module SampleData
       objChip.Instances = {Place(30, 20, "U1")}
       objChip.Instances(0).InstanceHeight = 1.75
       objChip.Instances(0).associatedHoles = {0}
+      objChip.Instances(0).Changed = clsInstance.InstanceChanged.eChanged
+      objChip.Instances(0).dLocation.Xpos = 2
       Dim objFiducial As New clsComponent With {.Name = "FID1MM", .PartNumber = "FIDUCIAL", .Type = clsBaseComponent.ComponentType.FIDUCIAL,
          .Shape = Shape(New clsExtrusion With {.zMax = 0.01})}
       objFiducial.Instances = {Place(2, 2, "FID1")}

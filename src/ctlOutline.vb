@@ -270,6 +270,11 @@ ErrorHandler:
                     Case Else
                         cboSide.SelectedIndex = 4
                 End Select
+                ' The component types keep their side in Instances(0).OnTop, where VerifyData
+                ' writes it.
+                If objOutline.Type = clsBaseComponent.ComponentType.cmpCompKeepIn Or objOutline.Type = clsBaseComponent.ComponentType.cmpCompKeepOut Or objOutline.Type = clsBaseComponent.ComponentType.cmpCompGroup Then
+                    If objOutline.Instances(0).OnTop Then cboSide.SelectedIndex = 0 Else cboSide.SelectedIndex = 1
+                End If
             ' Via and test point keepouts have no side choice, so the combo stays empty and
             ' hidden.
             Case Else
