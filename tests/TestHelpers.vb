@@ -1,3 +1,6 @@
+' The panels share one options object and one message loop, so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' What the panel tests share: the example's sample data, the options they set, and an answer
 ''' to a modal message box.
