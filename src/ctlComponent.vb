@@ -605,7 +605,7 @@ Public Class ctlComponent
             (txtPartNumber.Text <> .PartNumber) Or _
             (txtDeviceClass.Text <> objComponent.DeviceClass) Or _
             (CStr(txtFilename.Tag) <> .CADPath) Or _
-            (CDbl(numHeight.Value) * ConvFactor <> .Height) Or _
+            (numHeight.Value <> CType(.Height / ConvFactor, Decimal)) Or _
             (txtRDSeed.Text <> objComponent.RefDesPrefix) Or _
             (CDbl(txtXOffset.Text) * ConvFactor <> .Shape.Xpos) Or _
             (CDbl(txtYOffset.Text) * ConvFactor <> .Shape.Ypos) Or _
@@ -638,7 +638,7 @@ Public Class ctlComponent
             (txtPartNumber.Text <> .PartNumber) Or _
             (txtDeviceClass.Text <> objCopyOfComponent.DeviceClass) Or _
             (CStr(txtFilename.Tag) <> .CADPath) Or _
-            (CDbl(numHeight.Value) * ConvFactor <> .Height) Or _
+            (numHeight.Value <> CType(.Height / ConvFactor, Decimal)) Or _
             (CDbl(txtXOffset.Text) * ConvFactor <> .Shape.Xpos) Or _
             (CDbl(txtYOffset.Text) * ConvFactor <> .Shape.Ypos) Or _
             (CDbl(txtRotation.Text) <> .Shape.Rotation) Or _
@@ -741,16 +741,17 @@ Public Class ctlComponent
             objComponent.Shape.Extrusions(0).zMax = numHeight.Value * CType(ConvFactor, Decimal)
         End If
         ' Offsets, rotation and orientation are written only in Library mode, and only from text
-        ' that IsNumeric accepts. Any other text keeps the previous value.
+        ' that IsNumeric accepts. Any other text keeps the previous value. Offsets are stored
+        ' multiplied by ConvFactor, the inverse of ShowInfo.
         If (Me.DisplayMode = PropDisplayStyle.Library) Then
             If (IsNumeric(txtXOffset.Text)) Then
-                objComponent.Shape.Xpos = CDbl(txtXOffset.Text)
+                objComponent.Shape.Xpos = CDbl(txtXOffset.Text) * ConvFactor
             End If
             If (IsNumeric(txtYOffset.Text)) Then
-                objComponent.Shape.Ypos = CDbl(txtYOffset.Text)
+                objComponent.Shape.Ypos = CDbl(txtYOffset.Text) * ConvFactor
             End If
             If (IsNumeric(txtZOffset.Text)) Then
-                objComponent.Shape.Zpos = CDbl(txtZOffset.Text)
+                objComponent.Shape.Zpos = CDbl(txtZOffset.Text) * ConvFactor
             End If
             If (IsNumeric(txtRotation.Text)) Then
                 objComponent.Shape.Rotation = CDbl(txtRotation.Text)
