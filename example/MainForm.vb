@@ -116,11 +116,29 @@ Public Class MainForm
             ctl = ctlInst
          Case "Component"
             Dim ctlComp As New ctlComponent
+            Dim objComp As clsComponent = Revision.objECAD.Boards(0).Components(1)
+            Dim customProps = cwDatabase.clsLibrary.Instance.GetAllCustomProperties()
             AddHandler ctlComp.Recalculated, AddressOf Recalculated
             AddHandler ctlComp.OKButton, AddressOf ClosePanel
             AddHandler ctlComp.CancelButton, AddressOf ClosePanel
+            ' The library's custom properties get a row each, filled from the library by position.
+            AddHandler ctlComp.SetCustomPropertiesValuesInRightPanel,
+               Sub()
+                  For i As Integer = 0 To customProps.Count - 1
+                     ctlComp.SetValuesInCustomPropControl(customProps(i).Value, cwDatabase.clsLibrary.Instance.GetComponentPropertiesValue(CInt(objComp.ID), i + 1))
+                  Next
+               End Sub
+            AddHandler ctlComp.SetNewCustomPropertValueInDatabase, Sub(strValue As String, nKey As Integer, strName As String) lblMessage.Text = "Library: " & strName & " = " & strValue
+            AddHandler ctlComp.GetComponentFileNameAndDocID, Sub(strFile As String, ByRef strDoc As String, ByRef strID As String)
+                                                                strDoc = objComp.Name & ".sldprt"
+                                                                strID = objComp.ID
+                                                             End Sub
             ctlComp.SetDisplayMode(ctlComponent.PropDisplayStyle.CircuitWorks_Default)
-            loaded = ctlComp.ShowComponent(Revision.objECAD.Boards(0).Components(1), True)
+            For Each objProp In customProps
+               ctlComp.SetCustomPropertyControlsInRightPanel(objProp.Value, "")
+            Next
+            ctlComp.EnableControl(True)
+            loaded = ctlComp.ShowComponent(objComp, True)
             ctl = ctlComp
       End Select
       ClosePanel()
