@@ -155,10 +155,10 @@ Public Class MainForm
                End Sub
             AddHandler ctlComp.SetNewCustomPropertValueInDatabase, Sub(strValue As String, nKey As Integer, strName As String) lblMessage.Text = "Library: " & strName & " = " & strValue
             AddHandler ctlComp.GetComponentFileNameAndDocID, Sub(strFile As String, ByRef strDoc As String, ByRef strID As String)
-                                                                strDoc = objComp.Name & ".sldprt"
+                                                                strDoc = objComp.Name & ".prt"
                                                                 strID = objComp.ID
                                                              End Sub
-            ctlComp.SetDisplayMode(ctlComponent.PropDisplayStyle.CircuitWorks_Default)
+            ctlComp.SetDisplayMode(0) ' the default style
             For Each objProp In customProps
                ctlComp.SetCustomPropertyControlsInRightPanel(objProp.Value, "")
             Next

@@ -77,12 +77,12 @@ Public Class BoardItemTests
       Dim objRevision As clsRevision = Sample().latest
       Dim objBoard As clsBoard = objRevision.objECAD.Boards(0)
       objBoard.Buildstatus = clsBaseComponent.enmBuildStatus.IsQueued
-      objBoard.CADPath = "board.sldprt"
+      objBoard.CADPath = "board.prt"
       Dim ctl As New ctlBoard
       Assert.True(ctl.LoadObjECAD(objRevision, 0, True, 0))
       Assert.True(ctl.chkUseExisting.Checked)
-      Assert.Equal("board.sldprt", ctl.txtBoardPath.Text)
-      Assert.Equal("board.sldprt", objBoard.CADPath)
+      Assert.Equal("board.prt", ctl.txtBoardPath.Text)
+      Assert.Equal("board.prt", objBoard.CADPath)
       ' Three layers: the thickness comes from the layers, so the box is disabled.
       Assert.False(ctl.numThickness.Enabled)
 

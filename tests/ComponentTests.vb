@@ -2,6 +2,11 @@ Imports cwOPTDEF
 Imports Style = cwPropertiesCtl.ctlComponent.PropDisplayStyle
 
 Public Class ComponentTests
+   ' The display styles by value: 0 the default, 1 EDMD and 2 the CAD system's own.
+   Private Const DefaultStyle As Style = 0
+   Private Const EdmdStyle As Style = 1
+   Private Const CadStyle As Style = 2
+
    Private ReadOnly Property Options As clsOptionsData
       Get
          Return clsOptions.Instance
@@ -46,18 +51,18 @@ Public Class ComponentTests
          Assert.True(ctl.txtXOffset.Visible AndAlso ctl.cbOrientation.Visible AndAlso ctl.picAccept.Visible)
          Assert.False(ctl.txtXOffset.ReadOnly)
          Assert.False(ctl.cboBuildStatus.Enabled)
-         ctl.SetDisplayMode(Style.CircuitWorks_Default)
+         ctl.SetDisplayMode(DefaultStyle)
          ctl.EnableControl(True)
          Assert.True(ctl.txtInstances.Visible)
          Assert.False(ctl.txtXOffset.Visible OrElse ctl.lblOrientation.Visible)
          Assert.True(ctl.txtXOffset.ReadOnly)
          Assert.True(ctl.cboBuildStatus.Enabled AndAlso ctl.picAccept.Enabled)
-         ctl.SetDisplayMode(Style.CircuitWorks_EDMD)
+         ctl.SetDisplayMode(EdmdStyle)
          ctl.EnableControl(True)
          Assert.False(ctl.picAccept.Visible OrElse ctl.picAccept.Enabled)
          Assert.True(ctl.picReject.Visible AndAlso ctl.picReject.Enabled)
          Assert.True(ctl.txtPackageName.ReadOnly)
-         ctl.SetDisplayMode(Style.SolidWorks)
+         ctl.SetDisplayMode(CadStyle)
          ctl.EnableControl(True)
          Assert.False(ctl.picAccept.Visible OrElse ctl.picReject.Visible OrElse ctl.txtInstances.Visible)
          Assert.False(ctl.txtPackageName.ReadOnly)
@@ -71,9 +76,9 @@ Public Class ComponentTests
       Dim objComp As clsComponent = Sample().latest.objECAD.Boards(0).Components(0)
       objComp.Name = ""
       objComp.RefDesPrefix = ""
-      objComp.CADPath = "Parts/My Part.sldprt"
+      objComp.CADPath = "Parts/My Part.prt"
       Dim ctl As New ctlComponent
-      ctl.SetDisplayMode(Style.CircuitWorks_Default)
+      ctl.SetDisplayMode(DefaultStyle)
       Assert.True(ctl.ShowComponent(objComp, True))
       Assert.Equal("MyPart", ctl.txtPackageName.Text)
       Assert.Equal("R", ctl.txtRDSeed.Text)
@@ -104,7 +109,7 @@ Public Class ComponentTests
    Public Sub RejectAndSave_RestoreTheBackup()
       Dim objComp As clsComponent = Sample().latest.objECAD.Boards(0).Components(1)
       Dim ctl As New ctlComponent
-      ctl.SetDisplayMode(Style.CircuitWorks_Default)
+      ctl.SetDisplayMode(DefaultStyle)
       ctl.ShowComponent(objComp, True)
       Assert.False(ctl.IsDirtyFlag())
       ctl.txtPackageName.Text = "SOIC8W"
@@ -142,7 +147,7 @@ Public Class ComponentTests
          WithLibrary({"Value" & vbTab & "1" & vbTab & "1" & vbTab & "2.5", "Value" & vbTab & "1" & vbTab & "2" & vbTab & "0.12"},
             Sub()
                Dim ctl As New ctlComponent
-               ctl.SetDisplayMode(Style.CircuitWorks_Default)
+               ctl.SetDisplayMode(DefaultStyle)
                Dim lblRow = ctl.SplitContainerVertical.Panel1.Controls.OfType(Of Label).Single(Function(l) l.Text = "Theta")
                Dim txtRows = {"PWR", "Theta"}.Select(Function(tag) ctl.SplitContainerVertical.Panel2.Controls.OfType(Of TextBox).Single(Function(t) Equals(t.Tag, tag))).ToArray()
                Assert.Equal(lblRow.Top + 1, txtRows(1).Top)
@@ -170,7 +175,7 @@ Public Class ComponentTests
       WithLibrary({"Property" & vbTab & "7" & vbTab & "Supplier"},
          Sub()
             Dim ctl As New ctlComponent
-            ctl.SetDisplayMode(Style.CircuitWorks_Default)
+            ctl.SetDisplayMode(DefaultStyle)
             Dim nHeight As Integer = ctl.SplitContainerVertical.Height
             ctl.SetCustomPropertyControlsInRightPanel("Supplier", "Acme")
             Dim txt As Control = ctl.SplitContainerVertical.Panel2.Controls("txtCustomPropSupplier")
@@ -199,13 +204,13 @@ Public Class ComponentTests
       Dim strSettings As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(clsOptionsData).Assembly.Location), "cwOptions.txt")
       Dim bHadSettings As Boolean = IO.File.Exists(strSettings)
       Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "i5parts")
-      Dim strPart As String = IO.Path.Combine(strDir, "Part.sldprt")
+      Dim strPart As String = IO.Path.Combine(strDir, "Part.prt")
       IO.Directory.CreateDirectory(strDir)
       IO.File.WriteAllText(strPart, "")
       Dim strOldFolder As String = Options.LastLibraryFolder
       Try
          Dim ctl As New ctlComponent
-         ctl.SetDisplayMode(Style.CircuitWorks_Default)
+         ctl.SetDisplayMode(DefaultStyle)
          ctl.ShowComponent(objComp, True)
          ctl.cboBuildStatus.SelectedIndex = 1
          ctl.pbPreview.Image = Nothing
@@ -230,12 +235,12 @@ Public Class ComponentTests
 
          Options.IsSwXDotWorks = True
          AddHandler ctl.GetComponentFileNameAndDocID, Sub(strIn As String, ByRef strDoc As String, ByRef strID As String)
-                                                         Assert.Equal("Part.sldprt", strIn)
-                                                         strDoc = "Doc.sldprt"
+                                                         Assert.Equal("Part.prt", strIn)
+                                                         strDoc = "Doc.prt"
                                                          strID = "42"
                                                       End Sub
          Click(ctl.btnOpenPart)
-         Assert.Equal("Doc.sldprt", objComp.CADPath)
+         Assert.Equal("Doc.prt", objComp.CADPath)
          Assert.Equal("42", objComp.swDocID)
       Finally
          Options.IsSwXDotWorks = False
@@ -249,7 +254,7 @@ Public Class ComponentTests
    Public Sub VisibleColumnsAndLibraryButtons()
       Sample()
       Dim ctl As New ctlComponent
-      Using frm As Form = Shown(ctl, Style.CircuitWorks_Default)
+      Using frm As Form = Shown(ctl, DefaultStyle)
          Dim cols As New ArrayList
          ctl.GetVisiblePropertiesForColumn(cols)
          Assert.Contains("No. of Instances", cols.Cast(Of String))
