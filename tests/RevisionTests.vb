@@ -19,6 +19,19 @@ Public Class RevisionTests
    End Sub
 
    <Fact>
+   Public Sub ALanguageWithoutStrings_ShowsEnglish()
+      cwOPTDEF.clsOptions.Instance.CurrentLanguage = 7
+      Try
+         Dim ctl As New ctlRevision
+         Assert.Equal(7, CurrentLanguage)
+         Assert.Equal("Owner", ctl.lblOwner.Text)
+      Finally
+         cwOPTDEF.clsOptions.Instance.CurrentLanguage = 0
+         CurrentLanguage = 0
+      End Try
+   End Sub
+
+   <Fact>
    Public Sub StatusText_FollowsStatusOwnerAndSynchronised()
       Dim objRevision As clsRevision = Sample().Revisions(0)
       Dim ctl As New ctlRevision
