@@ -3,7 +3,7 @@ Imports cwPropertiesCtl
 ''' <summary>
 ''' The host's part: it holds the sample revisions, lists their items in the group list, shows one
 ''' panel at a time on them and handles the panels' events. Selecting a row of the list opens its
-''' panel; Recalculated re-links the model and refreshes the list; CloseControl closes the panel.
+''' panel; Recalculated refreshes the list; CloseControl closes the panel.
 ''' </summary>
 Public Class MainForm
    Inherits Form
@@ -178,7 +178,6 @@ Public Class MainForm
       {"Component group", clsBaseComponent.ComponentType.cmpCompGroup}, {"Other outline", clsBaseComponent.ComponentType.cmpOtherOutline}}
 
    Private Sub Recalculated()
-      Revision.objECAD.Link()
       grpList.RefreshCurrentView()
    End Sub
 

@@ -40,6 +40,9 @@ Public Module SampleData
       Return objRevisions
    End Function
 
+   ''' <summary>
+   ''' The model is linked to its layer stack when it is set as a revision's objECAD.
+   ''' </summary>
    Public Function BuildBoard() As clsUDTDEF
       Dim objECAD As New clsUDTDEF With {.CreationDate = "2026-11-30"}
       objECAD.Layers.Add(New clsLayer With {.name = "Top", .material = "Copper", .type = clsLayer.layerType.Included, .height = 0.035})
@@ -101,7 +104,6 @@ Public Module SampleData
       objBoard.ViaKeepOuts = {Outline("Via keepout", clsBaseComponent.ComponentType.cmpViaKeepOuts, 0)}
       objBoard.CompGroups = {Outline("Power group", clsBaseComponent.ComponentType.cmpCompGroup, 5)}
       objBoard.OtherOutlines = {Outline("Heat sink area", clsBaseComponent.ComponentType.cmpOtherOutline, 12)}
-      objECAD.Link()
       Return objECAD
    End Function
 End Module

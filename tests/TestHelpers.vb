@@ -28,7 +28,6 @@ Public Module TestHelpers
    ''' </summary>
    Public Function Answer(ByVal result As DialogResult, ByVal action As Action) As String
       Dim strText As String = Nothing
-      Dim owner As New Form
       Dim tmr As New Timer With {.Interval = 50}
       AddHandler tmr.Tick, Sub()
                               For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -43,7 +42,6 @@ Public Module TestHelpers
       action()
       tmr.Stop()
       tmr.Dispose()
-      owner.Dispose()
       Return strText
    End Function
 End Module
