@@ -106,10 +106,10 @@ Public Class clsInstance
 
    Public Enum InstanceOwner
       eUnowned = 0
-      BOARD_OWNER = 0
       eMCAD = 1
       COMPONENT_OWNER = 1
       eECAD = 2
+      BOARD_OWNER = 2
    End Enum
 
    Public Enum InstanceChanged

@@ -84,10 +84,10 @@ Public Class clsKeepout
 
    Public Enum KeepoutOwner
       UNOWNED = 0
-      kcBoardBOTTOM = 0
       ECADOWNED = 1
-      kcBoardTOP = 1
+      kcBoardBOTTOM = 1
       MCADOWNED = 2
+      kcBoardTOP = 2
    End Enum
 
    Public Enum RoutingLayers

@@ -137,6 +137,7 @@ Public Class MainForm
             Dim ctlInst As New ctlInstance
             AddHandler ctlInst.Recalculated, Sub(refDesChanged As Boolean) Recalculated()
             AddHandler ctlInst.CloseControl, AddressOf ClosePanel
+            If Revision.objECAD.Boards(0).Components(n).ConfigNames.Count > 0 Then ctlInst.SetConfigNamesAndValues()
             loaded = ctlInst.LoadObjECAD(Revision, n, nInst, True, True, 0)
             ctl = ctlInst
          Case "Component"

@@ -60,8 +60,10 @@ Public Module SampleData
       objResistor.Instances = {Place(10, 5, "R1"), Place(14, 5, "R2")}
       objResistor.Instances(1).OnTop = False
       objResistor.Instances(1).Layer = 2
-      Dim objChip As New clsComponent With {.Name = "SOIC8", .PartNumber = "IC-OPAMP", .DeviceClass = "IC", .RefDesPrefix = "U", .ID = "2",
+      Dim objChip As New clsComponent With {.Name = "SOIC8", .PartNumber = "IC-OPAMP", .DeviceClass = "IC", .RefDesPrefix = "U", .ID = "2", .CADPath = "soic8.part", .Buildstatus = clsBaseComponent.enmBuildStatus.LIBRARY,
          .Shape = Shape(New clsExtrusion With {.zMax = 1.75})}
+      objChip.ConfigNames.AddRange({"Low", "High"})
+      objChip.ConfigValues.AddRange({"1.2", "1.75"})
       objChip.Instances = {Place(30, 20, "U1")}
       objChip.Instances(0).InstanceHeight = 1.75
       objChip.Instances(0).associatedHoles = {0}

@@ -110,9 +110,9 @@ Public Class ctlInstance
         Me.cboPlacement.Items.AddRange(strPlacement)
 
         ' Index 0 maps to eUnowned, 1 to eMCAD and 2 to eECAD, in both ShowInfo and UpdateObjECAD.
-        Dim strOwner As String() = New String(2) {cwLanguage.clsLanguage.langStr(1030), _
+        Dim strOwner As String() = New String(2) {cwLanguage.clsLanguage.langStr(439), _
                                                     cwLanguage.clsLanguage.langStr(1031), _
-                                                    cwLanguage.clsLanguage.langStr(439)}
+                                                    cwLanguage.clsLanguage.langStr(1030)}
         Me.cboOwner.Items.Clear()
         Me.cboOwner.Items.AddRange(strOwner)
 

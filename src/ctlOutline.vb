@@ -85,9 +85,9 @@ Public Class ctlOutline
         cboFilter.Items.Clear()
         cboFilter.Items.AddRange(strFilter)
         Dim strOwner(2) As String
-        strOwner(0) = cwLanguage.clsLanguage.langStr(1030)
-        strOwner(1) = cwLanguage.clsLanguage.langStr(1031)
-        strOwner(2) = cwLanguage.clsLanguage.langStr(439)
+        strOwner(0) = cwLanguage.clsLanguage.langStr(439)
+        strOwner(1) = cwLanguage.clsLanguage.langStr(1030)
+        strOwner(2) = cwLanguage.clsLanguage.langStr(1031)
         ' Item order must match the index mapping in ShowInfo and VerifyData: 1 is ECAD owned, 2
         ' is MCAD owned, and anything else is unowned.
         cboOwner.Items.Clear()

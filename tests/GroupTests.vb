@@ -19,6 +19,7 @@ Public Class GroupTests
       Assert.Equal({"R1", "R2", "U1", "FID1"}, Texts(ctl.lvComponents))
       Dim objR2 As clsSelectedItem = ctl.lvComponents.Items(1).Tag
       Assert.Equal({1, 2}, {objR2.cptID, objR2.instID})
+      Assert.Equal("Unowned", ctl.lvComponents.Items(2).SubItems(3).Text)
       Assert.Equal({"Rev 2"}, Texts(ctl.lvAnnotations))
       Assert.Equal({"NET2"}, Texts(ctl.lvTraces))
       Assert.Equal({ctl.tbComponents, ctl.tbAnnotations, ctl.tbTraces}, ctl.tabControl.TabPages.Cast(Of TabPage))
@@ -31,6 +32,11 @@ Public Class GroupTests
       Dim loaded As Boolean = True
       Assert.NotNull(Answer(DialogResult.OK, Sub() loaded = ctl.LoadObjECAD(objRevisions, True, False)))
       Assert.False(loaded)
+
+      ' The route keepout is ECAD owned, as its panel shows it.
+      objRevisions.selectedItems = {Sel("RK", 0)}
+      Assert.True(ctl.LoadObjECAD(objRevisions, True, False))
+      Assert.Equal("ECAD", ctl.lvOutlines.Items(0).SubItems(1).Text)
    End Sub
 
    <Fact>

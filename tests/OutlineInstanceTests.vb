@@ -47,7 +47,7 @@ Public Class OutlineInstanceTests
          Dim ctl As ctlOutline = LoadOutline(objRevision, kind)
          Dim objOutline As clsKeepout = FirstOutline(objRevision, kind)
          Assert.Equal(objOutline.Name, ctl.txtIdentifier.Text)
-         Assert.Equal(If(objOutline.Owner = clsKeepout.KeepoutOwner.ECADOWNED, 1, 0), ctl.cboOwner.SelectedIndex)
+         Assert.Equal(If(objOutline.Owner = clsKeepout.KeepoutOwner.ECADOWNED, "ECAD", "Unowned"), ctl.cboOwner.Text)
          Dim nSides As Integer = 5
          If kind = clsBaseComponent.ComponentType.cmpOtherOutline Then nSides = 2
          If kind = clsBaseComponent.ComponentType.cmpViaKeepOuts Or kind = clsBaseComponent.ComponentType.cmpTestPntKeepOuts Then nSides = 0
@@ -73,7 +73,7 @@ Public Class OutlineInstanceTests
       Dim nRecalculated As Integer
       Dim ctl As ctlOutline = LoadOutline(objRevision, clsBaseComponent.ComponentType.cmpCompKeepOut)
       AddHandler ctl.Recalculated, Sub() nRecalculated += 1
-      ctl.cboOwner.SelectedIndex = 2
+      ctl.cboOwner.SelectedItem = "MCAD"
       ctl.numHeight.Value = CDec(3.2 / f)
       ctl.cboSide.SelectedIndex = 1
       ctl.txtIdentifier.Text = "Renamed"
@@ -142,7 +142,8 @@ Public Class OutlineInstanceTests
       Dim ctl As ctlInstance = LoadInstance(objRevision)
       Assert.Equal("IC-OPAMP", ctl.txtPartNumber.Text)
       Assert.Equal("U1", ctl.txtRefDes.Text)
-      Assert.Equal({0, 0, 0, 0, 0}, {ctl.cboFilter.SelectedIndex, ctl.cboPlacement.SelectedIndex, ctl.cboOwner.SelectedIndex, ctl.cboSide.SelectedIndex, ctl.cboLayer.SelectedIndex})
+      Assert.Equal({0, 0, 0, 0}, {ctl.cboFilter.SelectedIndex, ctl.cboPlacement.SelectedIndex, ctl.cboSide.SelectedIndex, ctl.cboLayer.SelectedIndex})
+      Assert.Equal("Unowned", ctl.cboOwner.Text)
       Assert.Equal({"Top (Electrical)", "Core (Non-electrical)", "Bottom (Electrical)"}, ctl.cboLayer.Items.Cast(Of String))
       Assert.Equal(0D, ctl.numAngle.Value)
       Assert.Equal(CDec(30 / f), ctl.numCptX.Value)
@@ -166,7 +167,7 @@ Public Class OutlineInstanceTests
       ctl.txtPartNumber.Text = "IC-2"
       ctl.cboFilter.SelectedIndex = 1
       ctl.cboPlacement.SelectedIndex = 1
-      ctl.cboOwner.SelectedIndex = 2
+      ctl.cboOwner.SelectedItem = "ECAD"
       ctl.numAngle.Value = 45
       ctl.numCptY.Value = CDec(25 / f)
       ctl.txtHeight.Text = "2"
@@ -246,12 +247,14 @@ Public Class OutlineInstanceTests
 
    <Fact>
    Public Sub Instance_Configuration_SetsAndFollowsHeight()
+      ' The example turns the configurations on for a component that has them.
+      Using frm As New example.MainForm
+         frm.ShowPanel("Instance")
+         Dim ctlHosted As ctlInstance = frm.Controls.OfType(Of Panel).Single.Controls.OfType(Of ctlInstance).Single
+         Assert.Equal({"Low", "High"}, ctlHosted.cboConfig.Items.Cast(Of String))
+         Assert.Equal("High", ctlHosted.cboConfig.Text)
+      End Using
       Dim objRevision As clsRevision = Sample().latest
-      With objRevision.objECAD.Boards(0).Components(1)
-         .CADPath = "soic8.part"
-         .ConfigNames.AddRange({"Low", "High"})
-         .ConfigValues.AddRange({"1.2", "1.75"})
-      End With
       Dim objInstance As clsInstance = objRevision.objECAD.Boards(0).Components(1).Instances(0)
       Assert.Equal({"NA"}, LoadInstance(objRevision).cboConfig.Items.Cast(Of String))
       Dim ctl As ctlInstance = LoadInstance(objRevision, True)
