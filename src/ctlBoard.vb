@@ -300,6 +300,7 @@ Public Class ctlBoard
             End If
         Catch ex As Exception
         End Try
+        FileDialog1.Dispose()
 
     End Sub
     Private Sub picAccept_Click(ByVal sender As Object, ByVal e As EventArgs) Handles picAccept.Click

@@ -1237,7 +1237,7 @@ Public Class ctlComponent
     End Sub
 
     Private Sub btnOpenPart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenPart.Click
-        ' Any exception during browsing is caught and ignored without a message.
+        ' Any exception during browsing is caught and shown in a message.
         Try
             ' Under IsSwXDotWorks the host supplies the document name and ID through the ByRef
             ' arguments. The component changes only when both come back non-empty.
@@ -1271,9 +1271,10 @@ Public Class ctlComponent
                     clsOptions.Instance.Save()
                     If (Verify And Not objComponent Is Nothing) Then Call UpdateComponentObject()
                 End If
+                objOpenFile.Dispose()
             End If
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

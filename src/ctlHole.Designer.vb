@@ -19,6 +19,7 @@ Partial Class ctlHole
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ctlHole))
         Me.txtAssPart = New System.Windows.Forms.TextBox()
         Me.numDiameter = New System.Windows.Forms.NumericUpDown()
@@ -56,7 +57,7 @@ Partial Class ctlHole
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.picReject = New System.Windows.Forms.PictureBox()
         Me.picAccept = New System.Windows.Forms.PictureBox()
-        Me.ToolTip1 = New System.Windows.Forms.ToolTip()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         CType(Me.numDiameter, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numCptY, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numCptX, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -19,6 +19,7 @@ Partial Class ctlInstance
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ctlInstance))
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.lblHeight = New System.Windows.Forms.Label
@@ -59,8 +60,8 @@ Partial Class ctlInstance
         Me.txtRefDes = New System.Windows.Forms.TextBox
         Me.cboFilter = New System.Windows.Forms.ComboBox
         Me.cboPlacement = New System.Windows.Forms.ComboBox
-        Me.ImageList1 = New System.Windows.Forms.ImageList
-        Me.ToolTip1 = New System.Windows.Forms.ToolTip
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.picReject = New System.Windows.Forms.PictureBox
         Me.picAccept = New System.Windows.Forms.PictureBox
         Me.GroupPanel1 = New DevComponents.DotNetBar.Controls.GroupPanel
