@@ -14,8 +14,8 @@ Partial Public Class ctlGroup
     ''' </summary>
     Private SortingColumn As ColumnHeader
     ''' <summary>
-    ''' The order the next repeat click on SortingColumn will use; choosing a different column does
-    ''' not reset it.
+    ''' The order the next repeat click on SortingColumn will use; choosing a different column sets it
+    ''' back, so that the repeat click there sorts descending.
     ''' </summary>
     Private SortAscending As Boolean
     ''' <summary>
@@ -44,9 +44,9 @@ Partial Public Class ctlGroup
             Me.lvAnnotations.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvAnnotations.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        ' Expects an item to be selected and its Tag to hold a clsSelectedItem or Nothing; the
-        ' host receives that object.
-        RaiseEvent SelectComponent(CType(Me.lvAnnotations.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        ' With an item selected, its Tag (a clsSelectedItem or Nothing) goes to the host; a click
+        ' that leaves nothing selected raises nothing.
+        If Me.lvAnnotations.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvAnnotations.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvBoardOutlines_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvBoardOutlines.Click
@@ -57,7 +57,7 @@ Partial Public Class ctlGroup
             Me.lvBoardOutlines.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvBoardOutlines.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvBoardOutlines.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvBoardOutlines.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvBoardOutlines.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvComponents_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvComponents.Click
@@ -68,7 +68,7 @@ Partial Public Class ctlGroup
             Me.lvComponents.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvComponents.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvComponents.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvComponents.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvComponents.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvFilledAreas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvFilledAreas.Click
@@ -79,7 +79,7 @@ Partial Public Class ctlGroup
             Me.lvFilledAreas.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvFilledAreas.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvFilledAreas.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvFilledAreas.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvFilledAreas.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvLayers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvLayers.Click
@@ -90,7 +90,7 @@ Partial Public Class ctlGroup
             Me.lvLayers.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvLayers.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvLayers.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvLayers.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvLayers.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvNonPlated_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvNonPlated.Click
@@ -101,7 +101,7 @@ Partial Public Class ctlGroup
             Me.lvNonPlated.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvNonPlated.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvNonPlated.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvNonPlated.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvNonPlated.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvOutlines_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvOutlines.Click
@@ -112,7 +112,7 @@ Partial Public Class ctlGroup
             Me.lvOutlines.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvOutlines.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvOutlines.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvOutlines.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvOutlines.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvPads_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvPads.Click
@@ -123,7 +123,7 @@ Partial Public Class ctlGroup
             Me.lvPads.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvPads.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvPads.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvPads.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvPads.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvPlated_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvPlated.Click
@@ -134,7 +134,7 @@ Partial Public Class ctlGroup
             Me.lvPlated.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvPlated.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvPlated.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvPlated.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvPlated.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvTraces_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvTraces.Click
@@ -145,7 +145,7 @@ Partial Public Class ctlGroup
             Me.lvTraces.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvTraces.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvTraces.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvTraces.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvTraces.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 
     Private Sub lvVias_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvVias.Click
@@ -156,7 +156,7 @@ Partial Public Class ctlGroup
             Me.lvVias.Items.Item(iCount - 1).ForeColor = Me.lvForeColour
             Me.lvVias.Items.Item(iCount - 1).BackColor = Me.lvBackColour
         End If
-        RaiseEvent SelectComponent(CType(Me.lvVias.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
+        If Me.lvVias.SelectedItems.Count > 0 Then RaiseEvent SelectComponent(CType(Me.lvVias.SelectedItems.Item(0).Tag, cwUDTDEF.clsSelectedItem))
     End Sub
 #End Region
 
@@ -236,6 +236,7 @@ Partial Public Class ctlGroup
             Else
                 ' New column. Sort ascending.
                 sort_order = System.Windows.Forms.SortOrder.Ascending
+                SortAscending = False
             End If
 
             ' Save the new sorting column.

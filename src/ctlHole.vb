@@ -206,6 +206,12 @@ Public Class ctlHole
                     strUnits = cwLanguage.clsLanguage.langStr(1014)
                     ConvFactor = UnitsMM
             End Select
+            ' The labels follow, because the units option may have changed since TranslateForm.
+            lblHoleX.Text = cwLanguage.clsLanguage.langStr(470) & " (" & strUnits & ")"
+            lblHoleY.Text = cwLanguage.clsLanguage.langStr(471) & " (" & strUnits & ")"
+            lblDiameter.Text = cwLanguage.clsLanguage.langStr(473) & " (" & strUnits & ")"
+            lblZmin.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")"
+            lblZmax.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")"
             ShowInfo()
             Verify = True
             LoadUDT = True
@@ -290,8 +296,8 @@ Public Class ctlHole
         If objHole.Shape.nExtrusions > 0 Then
             If objHole.Shape.Extrusions(0).ExtrudeType = clsExtrusion.enmExtrudeType.ACIS Then
                 txtExtrudeType.Text = cwLanguage.clsLanguage.langStr(1534)
-                txtZmax.Text = objHole.Shape.Extrusions(0).zMax.ToString
-                txtZmin.Text = objHole.Shape.Extrusions(0).zMin.ToString
+                txtZmax.Text = (objHole.Shape.Extrusions(0).zMax / ConvFactor).ToString
+                txtZmin.Text = (objHole.Shape.Extrusions(0).zMin / ConvFactor).ToString
                 txtZmax.Visible = True
                 txtZmin.Visible = True
                 lblZmax.Visible = True
@@ -320,9 +326,11 @@ Public Class ctlHole
         End If
 
         ' Setting Text fires txtCustomName_TextChanged, which writes the name back and raises
-        ' UpdateHoleName, even during load.
+        ' UpdateHoleName, even during load. A hole without a name clears the previous hole's.
         If objHole.customName IsNot Nothing Then
             txtCustomName.Text = objHole.customName
+        Else
+            txtCustomName.Text = ""
         End If
     End Sub
 
@@ -384,11 +392,17 @@ Public Class ctlHole
         If Verify And objRevision IsNot Nothing Then
             VerifyData()
         End If
+        If Verify Then
+            DirtyFlag = True
+        End If
     End Sub
 
     Private Sub numCptY_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numCptY.ValueChanged
         If Verify And objRevision IsNot Nothing Then
             VerifyData()
+        End If
+        If Verify Then
+            DirtyFlag = True
         End If
     End Sub
 
@@ -396,11 +410,14 @@ Public Class ctlHole
         If Verify And objRevision IsNot Nothing Then
             VerifyData()
         End If
+        If Verify Then
+            DirtyFlag = True
+        End If
     End Sub
 
     ''' <summary>
-    ''' Combo changes mark the hole dirty here. The numeric boxes mark it dirty only in their Click
-    ''' handlers.
+    ''' Combo changes mark the hole dirty here. The numeric boxes mark it dirty in their ValueChanged
+    ''' handlers, and when clicked.
     ''' </summary>
     Private Sub cboHoleType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboHoleType.SelectedIndexChanged
         If Verify And objRevision IsNot Nothing Then

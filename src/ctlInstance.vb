@@ -188,8 +188,13 @@ Public Class ctlInstance
             numOffset.Visible = ShowPositionInfo
             numAngle.Visible = ShowPositionInfo
 
-            ' Enabled in every mode, including the read-only mode 1.
+            ' Enabled and shown here; the read-only mode 1 disables it, and mode 2 hides it with the
+            ' height below.
             cboConfig.Enabled = True
+            lblHeight.Visible = True
+            txtHeight.Visible = True
+            lblConfig.Visible = True
+            cboConfig.Visible = True
 
             ' Mode 1 is read-only with the exchange notes shown and only reject available. Mode 2
             ' allows part number and ref des only and hides height and configuration. Any other
@@ -206,6 +211,7 @@ Public Class ctlInstance
                     numCptX.Enabled = False
                     numCptY.Enabled = False
                     txtHeight.Enabled = False
+                    cboConfig.Enabled = False
                     numOffset.Enabled = False
                     numAngle.Enabled = False
                     pnlEDMDLabel.Visible = True
@@ -271,7 +277,7 @@ Public Class ctlInstance
             Me.lblHeight.Text = cwLanguage.clsLanguage.langStr(2165) & " (" & strUnits & ")"
 
             Call ShowInfo()
-            If InstantChanges Then Verify = True
+            Verify = InstantChanges
 
             Return True
         Catch
@@ -542,9 +548,9 @@ Public Class ctlInstance
             End If
         End If
 
-        ' Empty text leaves the stored height unchanged. Otherwise the text goes through VB's
-        ' implicit conversion to Double.
-        If txtHeight.Text.Length <> 0 Then
+        ' Empty or non-numeric text leaves the stored height unchanged. Otherwise the text goes
+        ' through VB's implicit conversion to Double.
+        If txtHeight.Text.Length <> 0 And IsNumeric(txtHeight.Text) Then
             Dim HeightGiven As Double = Me.txtHeight.Text
             objRevision.objECAD.Boards(0).Components(CptNo).Instances(InstNo).InstanceHeight = HeightGiven
         End If

@@ -131,6 +131,8 @@ Public Class ctlLayer
                     ConvFactor = UnitsMM
             End Select
             lblHeight.Text = cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")"
+            lblzMax.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")"
+            lblzMin.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")"
 
             txtName.Text = objLocalLayer.name
             If objLocalLayer.material = "" Then

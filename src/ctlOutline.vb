@@ -215,6 +215,10 @@ ErrorHandler:
                 strUnits = cwLanguage.clsLanguage.langStr(1014)
                 ConvFactor = UnitsMM
         End Select
+        ' The labels follow, because the units option may have changed since TranslateForm.
+        lblHeight.Text = cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")"
+        lblZmin.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")"
+        lblZmax.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")"
 
         ' Load the keepout name
         txtIdentifier.Text = objOutline.Name
@@ -319,8 +323,8 @@ ErrorHandler:
         ' Fill in the z min/max and the zmin/zmax definition.
         If objOutline IsNot Nothing Then
             ' Extrusions(0) must exist, and each layer index must be valid in objECAD.Layers.
-            txtZmin.Text = objOutline.Shape.Extrusions(0).zMin.ToString
-            txtZmax.Text = objOutline.Shape.Extrusions(0).zMax.ToString
+            txtZmin.Text = (objOutline.Shape.Extrusions(0).zMin / ConvFactor).ToString
+            txtZmax.Text = (objOutline.Shape.Extrusions(0).zMax / ConvFactor).ToString
             Select Case objOutline.Shape.Extrusions(0).zMaxDef
                 Case clsExtrusion.enmZdefinition.FROMLAYER
                     ' A zero offset selects the template without an offset value.
@@ -485,6 +489,10 @@ ErrorHandler:
                 End If
                 ' Shows the definitions as just rewritten for the new side.
                 ShowDefinitionInfo()
+            ' The other types with a side choice keep it in RoutingLayerType alone, whose values
+            ' follow the entries' order.
+            Case clsBaseComponent.ComponentType.cmpTraceKeepOuts, clsBaseComponent.ComponentType.cmpSilkKeepOuts, clsBaseComponent.ComponentType.cmpHoleKeepOuts, clsBaseComponent.ComponentType.cmpSoldermaskKeepOut
+                objOutline.RoutingLayerType = cboSide.SelectedIndex
         End Select
 
         ' Only these types take the name from the box. For other types the typed name is

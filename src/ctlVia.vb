@@ -184,10 +184,9 @@ Public Class ctlVia
                 Next
 
                 txtName.Text = objRevision.objECAD.Boards(0).Vias(ViaNoIn).Name
-                ' Heights come from the first extrusion only and are shown unconverted, in stored
-                ' units.
-                txtZmin.Text = objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.Extrusions(0).zMin.ToString
-                txtZmax.Text = objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.Extrusions(0).zMax.ToString
+                ' Heights come from the first extrusion only and are shown in display units.
+                txtZmin.Text = (objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.Extrusions(0).zMin / ConvFactor).ToString
+                txtZmax.Text = (objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.Extrusions(0).zMax / ConvFactor).ToString
 
                 ' Must run after objRevision is set, because layer names are looked up through it.
                 Call ShowDefinitionInfo(objRevision.objECAD.Boards(0).Vias(ViaNoIn))

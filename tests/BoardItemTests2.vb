@@ -77,7 +77,7 @@ Public Class BoardItemTests2
       Assert.Equal(0.6 / f, CDbl(ctl.numDiameter.Value), 6)
       Assert.Equal(0.3 / f, CDbl(ctl.numHoleDiameter.Value), 6)
       Assert.Equal("0", ctl.txtZmin.Text)
-      Assert.Equal("1.6", ctl.txtZmax.Text)
+      Assert.Equal((1.6 / f).ToString, ctl.txtZmax.Text)
       Assert.Equal("Bottom of layer Bottom", ctl.txtZminDef.Text)
       Assert.Equal("Top of layer Top", ctl.txtZmaxDef.Text)
 
@@ -137,7 +137,7 @@ Public Class BoardItemTests2
       Assert.Equal(0, ctl.cboHoleType.SelectedIndex)
       Assert.Equal(If(plated, 0, 1), ctl.cboHoleOwner.SelectedIndex)
       Assert.Equal(If(plated, "Extrusion", "Solid Body"), ctl.txtExtrudeType.Text)
-      Assert.Equal(If(plated, "", "1.6"), ctl.txtZmax.Text)
+      Assert.Equal(If(plated, "", (1.6 / f).ToString), ctl.txtZmax.Text)
       Assert.Equal(If(plated, "Moved 2 mm up", ""), ctl.txtChangeNote.Text)
 
       Click(ctl.numCptX)
@@ -164,6 +164,30 @@ Public Class BoardItemTests2
          Assert.False(.IsFilteredOut)
          Assert.Null(.customName)
       End With
+
+      ' An edit from the keyboard or the wheel, with no click in the box, also asks on reject.
+      Assert.True(ctl.LoadUDT(objRevisions.latest, 0, plated, 0))
+      ctl.numCptY.Value = CDec(5 / f)
+      Assert.NotNull(Answer(DialogResult.No, Sub() Click(ctl.picReject)))
+      Assert.Equal(If(plated, 22, 36), If(plated, objBoard.PlatedHoles(0), objBoard.NonPlatedHoles(0)).Ypos, 6)
+   End Sub
+
+   ''' <summary>
+   ''' Panels built before the units option changes name the new units once they load an item.
+   ''' </summary>
+   <Fact>
+   Public Sub PanelsBuiltBeforeAUnitsChange_NameTheNewUnits()
+      Sample()
+      Dim ctlHl As New ctlHole
+      Dim ctlLy As New ctlLayer
+      Dim ctlOl As New ctlOutline
+      Dim objRevision As clsRevision = Sample(True).latest
+      Assert.True(ctlHl.LoadUDT(objRevision, 0, False, 0))
+      Assert.True(ctlLy.LoadUDT(objRevision, 0, 0))
+      Assert.True(ctlOl.LoadUDT(objRevision, clsBaseComponent.ComponentType.cmpCompKeepOut, 0, 0))
+      For Each lbl As Label In {ctlHl.lblHoleX, ctlHl.lblHoleY, ctlHl.lblDiameter, ctlHl.lblZmin, ctlHl.lblZmax, ctlLy.lblzMin, ctlLy.lblzMax, ctlOl.lblHeight, ctlOl.lblZmin, ctlOl.lblZmax}
+         Assert.EndsWith("(mils)", lbl.Text)
+      Next
    End Sub
 
    ''' <summary>

@@ -72,6 +72,11 @@ Public Class GroupTests
          Click(ctl.lvComponents)
          Assert.Same(ctl.lvComponents.Items(2).Tag, raised)
          Assert.Equal(2, raised.cptID)
+         ' A ctrl-click on the only selected row leaves nothing selected, and raises nothing.
+         ctl.lvComponents.Items(2).Selected = False
+         raised = Nothing
+         Click(ctl.lvComponents)
+         Assert.Null(raised)
 
          Dim columnClick As Reflection.MethodInfo = GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
          columnClick.Invoke(ctl.lvComponents, {New ColumnClickEventArgs(0)})

@@ -56,8 +56,8 @@ Public Class OutlineInstanceTests
          Assert.Equal(CDec(objOutline.Shape.Height / f), ctl.numHeight.Value)
          Assert.Equal(kind = clsBaseComponent.ComponentType.cmpOtherOutline Or kind = clsBaseComponent.ComponentType.cmpCompKeepIn Or kind = clsBaseComponent.ComponentType.cmpCompKeepOut, ctl.numHeight.Enabled)
          Assert.Equal(0, ctl.cboFilter.SelectedIndex)
-         Assert.Equal("1.6", ctl.txtZmin.Text)
-         Assert.Equal((1.6 + objOutline.Shape.Extrusions(0).zMaxOffset).ToString, ctl.txtZmax.Text)
+         Assert.Equal((1.6 / f).ToString, ctl.txtZmin.Text)
+         Assert.Equal(((1.6 + objOutline.Shape.Extrusions(0).zMaxOffset) / f).ToString, ctl.txtZmax.Text)
          Assert.Equal("Top of layer Top", ctl.txtZminDef.Text)
          Dim strMax As String = If(objOutline.Shape.Extrusions(0).zMaxOffset = 0, "Top of layer Top", "Top of layer Top, offset " & objOutline.Shape.Extrusions(0).zMaxOffset & " mm")
          Assert.Equal(strMax, ctl.txtZmaxDef.Text)
@@ -119,6 +119,10 @@ Public Class OutlineInstanceTests
       Assert.Equal("Fan area", objBoard.OtherOutlines(0).Name)
       Assert.Equal(-12, objBoard.OtherOutlines(0).Shape.Extrusions(0).zMaxOffset, 9)
       Assert.Equal(1, LoadOutline(objRevision, clsBaseComponent.ComponentType.cmpOtherOutline).cboSide.SelectedIndex)
+
+      ctl = LoadOutline(objRevision, clsBaseComponent.ComponentType.cmpTraceKeepOuts)
+      ctl.cboSide.SelectedIndex = 3
+      Assert.Equal(clsKeepout.RoutingLayers.FrontSurface, FirstOutline(objRevision, clsBaseComponent.ComponentType.cmpTraceKeepOuts).RoutingLayerType)
    End Sub
 
    ''' <summary>
@@ -195,6 +199,16 @@ Public Class OutlineInstanceTests
       ctl.numCptX.Value = CDec(31 / f)
       Assert.Equal(0.0, objInstance.Rotation)
       Assert.Equal(31, objInstance.Xpos, 9)
+      ' A letter or a lone point in the height box keeps the stored height.
+      ctl.txtHeight.Text = "a"
+      ctl.txtHeight.Text = "."
+      Assert.Equal(2, objInstance.InstanceHeight)
+
+      ' Loaded without instant changes, an edit stays in the panel.
+      Dim ctlLater As New ctlInstance
+      Assert.True(ctlLater.LoadObjECAD(objRevision, 1, 0, True, False, 0))
+      ctlLater.txtRefDes.Text = "U8"
+      Assert.Equal("U7", objInstance.RefDes)
    End Sub
 
    <Fact>
