@@ -206,12 +206,9 @@ Public Class ctlHole
                     strUnits = cwLanguage.clsLanguage.langStr(1014)
                     ConvFactor = UnitsMM
             End Select
-            ' The labels follow, because the units option may have changed since TranslateForm.
-            lblHoleX.Text = cwLanguage.clsLanguage.langStr(470) & " (" & strUnits & ")"
-            lblHoleY.Text = cwLanguage.clsLanguage.langStr(471) & " (" & strUnits & ")"
-            lblDiameter.Text = cwLanguage.clsLanguage.langStr(473) & " (" & strUnits & ")"
-            lblZmin.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")"
-            lblZmax.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")"
+            ' Labels, tooltips and combo entries again, because the units option may have changed
+            ' since construction; ShowInfo then selects the combo entries.
+            TranslateForm()
             ShowInfo()
             Verify = True
             LoadUDT = True

@@ -131,8 +131,9 @@ Public Class ctlLayer
                     ConvFactor = UnitsMM
             End Select
             lblHeight.Text = cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")"
-            lblzMax.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")"
-            lblzMin.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")"
+            ' The other labels, tooltips and type entries follow the units too; the type entry is
+            ' selected below.
+            TranslateForm()
 
             txtName.Text = objLocalLayer.name
             If objLocalLayer.material = "" Then

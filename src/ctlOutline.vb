@@ -215,10 +215,9 @@ ErrorHandler:
                 strUnits = cwLanguage.clsLanguage.langStr(1014)
                 ConvFactor = UnitsMM
         End Select
-        ' The labels follow, because the units option may have changed since TranslateForm.
-        lblHeight.Text = cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")"
-        lblZmin.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")"
-        lblZmax.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")"
+        ' Labels, tooltips and combo entries again, because the units option may have changed
+        ' since construction; the entries are selected below.
+        TranslateForm()
 
         ' Load the keepout name
         txtIdentifier.Text = objOutline.Name
