@@ -1,12 +1,5 @@
 Imports System.Resources
-Imports swDocManager.swDocumentManagerNS
-Imports swDocManager.swDmConstants
-Imports System.Data.SqlClient
-Imports System.Runtime.InteropServices
-Imports System.Drawing.Bitmap
-Imports System.Drawing.Image
 Imports cwLanguage.clsLanguage
-Imports System.Windows.Forms.Form
 
 Public Class ctlFilledArea
     Dim objRevision As cwUDTDEF.clsRevision

@@ -1,13 +1,11 @@
 Imports System.Linq
 Imports System.Collections.Generic
-Imports cwPropertiesCtl.modGlobal
 Imports System.Windows.Forms
 Imports System.Data.OleDb
 Imports cwDatabase.clsLibrary
 Imports cwUDTDEF
 Imports cwDatabase
 Imports cwOPTDEF
-Imports cwLanguage.clsLanguageSupport
 
 
 Partial Public Class ctlGroup
