@@ -188,7 +188,6 @@ Partial Public Class ctlGroup
             lvItem.SubItems.Add(langStr(455))
       End Select
 
-      ' NEW : 3.0.4
       lvItem.SubItems.Add(objPad.AssPinID)
 
       ' The layer comes from the first extrusion's lower bound. Its type picks the suffix added

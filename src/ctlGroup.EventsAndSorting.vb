@@ -160,7 +160,7 @@ Partial Public Class ctlGroup
     End Sub
 #End Region
 
-#Region "Added for sorting"
+#Region "Column sorting"
     ''' <summary>
     ''' Every ColumnClick handler passes its own list and the clicked column index to SortColumns.
     ''' </summary>

@@ -656,7 +656,6 @@ Public Class ctlInstance
         Call CloseForm(False)
     End Sub
 
-    ''WORKS-3631 
     Private Sub picReject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picReject.Click
         Me.IsConfigAvailable = False
         Call CloseForm(True)
@@ -700,7 +699,6 @@ Public Class ctlInstance
         picAccept.Image = CType(rm.GetObject("Props_Accept_20x20"), Bitmap)
     End Sub
 
-    ''WORKS-3631 Adding reject button
     Private Sub picReject_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picReject.MouseEnter
         picReject.Image = CType(rm.GetObject("Props_Reject_20x20_over"), Bitmap)
     End Sub

@@ -29,7 +29,7 @@ Public Class ctlPad
         lblAssPin.Text = clsLanguage.langStr(917)
         chkTestPoint.Text = clsLanguage.langStr(918)
 
-        'Layer Information: Enhancement 15713
+        'Layer information
         lblLayer.Text = clsLanguage.langStr(1501)
 
         ' Index 0 must mean filtered in and index 1 filtered out, to match LoadUDT and VerifyData.
@@ -59,7 +59,7 @@ Public Class ctlPad
         ToolTip1.SetToolTip(lblAssPin, clsLanguage.langStr(917))
         ToolTip1.SetToolTip(chkTestPoint, clsLanguage.langStr(918))
 
-        'Layer Information: Enhancement 15713
+        'Layer information
         ToolTip1.SetToolTip(lblLayer, clsLanguage.langStr(1501))
 
         ToolTip1.SetToolTip(picAccept, clsLanguage.langStr(937))

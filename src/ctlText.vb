@@ -193,7 +193,7 @@ Public Class ctlText
 
 #End Region
 
-#Region "Join Button Control Logic"
+#Region "Control Logic"
 
 #Region "Update/Verify Values"
 
