@@ -109,7 +109,7 @@ Public Class ctlBoard
 
             ' 0 or any other value means full edit, 1 partial edit (reject only), 2 display only.
             Select Case DisplayMode
-                Case 1
+                Case cwPropsForm.ViewMode.View
                     'PARTIAL EDIT
                     numThickness.Enabled = False
                     btnBrowse.Enabled = False
@@ -119,7 +119,7 @@ Public Class ctlBoard
                     picAccept.Visible = False
                     picReject.Visible = True
 
-                Case 2
+                Case cwPropsForm.ViewMode.EditInSitu
                     'DISPLAY ONLY
                     numThickness.Enabled = False
                     btnBrowse.Enabled = False

@@ -83,7 +83,7 @@ Public Class ctlFileInfo
             ' with no buttons. 3 is editable with both buttons. Any other value leaves each
             ' control's Enabled and Visible state as it already was.
             Select Case DisplayMode
-                Case 1
+                Case cwPropsForm.ViewMode.View
                     txtFileType.Enabled = False
                     numVersion.Enabled = False
                     txtBoardName.Enabled = False
@@ -94,7 +94,7 @@ Public Class ctlFileInfo
 
                     picAccept.Visible = False
                     picReject.Visible = True
-                Case 2
+                Case cwPropsForm.ViewMode.EditInSitu
                     txtFileType.Enabled = False
                     numVersion.Enabled = False
                     txtBoardName.Enabled = False

@@ -72,12 +72,12 @@ Public Class ctlFilledArea
             lAreaNoIn = AreaNoIn
 
             Select Case DisplayMode        ' 0 = Properties mode, 1 = Item Report Mode, 2 = Display Only
-                Case 1  'Filled Area Report Mode
+                Case cwPropsForm.ViewMode.View  'Filled Area Report Mode
                     txtAreaName.Enabled = False
                     cboFilter.Enabled = False
                     picAccept.Visible = False
                     picReject.Visible = True
-                Case 2  'Display Only
+                Case cwPropsForm.ViewMode.EditInSitu  'Display Only
                     txtAreaName.Enabled = False
                     cboFilter.Enabled = False
                     picAccept.Visible = False

@@ -151,7 +151,7 @@ Public Class ctlHole
             ' buttons.
             Select Case DisplayMode  'set enable/disable mode
 
-                Case 1    'informational only - everything disabled with exceptions
+                Case cwPropsForm.ViewMode.View    'informational only - everything disabled with exceptions
                     numCptX.Enabled = False
                     numCptY.Enabled = False
                     numDiameter.Enabled = False
@@ -163,7 +163,7 @@ Public Class ctlHole
                     pnlEDMDLabel.Visible = True
                     pnlEDMDValues.Visible = True
 
-                Case 2   'search only - everything disabled
+                Case cwPropsForm.ViewMode.EditInSitu   'search only - everything disabled
 
                     numCptX.Enabled = False
                     numCptY.Enabled = False

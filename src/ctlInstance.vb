@@ -200,7 +200,7 @@ Public Class ctlInstance
             ' allows part number and ref des only and hides height and configuration. Any other
             ' value makes everything editable.
             Select Case DisplayMode
-                Case 1
+                Case cwPropsForm.ViewMode.View
                     txtPartNumber.Enabled = False
                     txtRefDes.Enabled = False
                     cboFilter.Enabled = False
@@ -218,7 +218,7 @@ Public Class ctlInstance
                     pnlEDMDValues.Visible = True
                     picAccept.Visible = False
                     picReject.Visible = True
-                Case 2
+                Case cwPropsForm.ViewMode.EditInSitu
                     txtPartNumber.Enabled = True
                     txtRefDes.Enabled = True
                     cboFilter.Enabled = False

@@ -92,7 +92,7 @@ Public Class ctlLayer
             layerNo = layerNoIn
 
             Select Case DisplayMode
-                Case 1 'ReadOnly
+                Case cwPropsForm.ViewMode.View 'ReadOnly
                     Me.txtName.Enabled = False
                     Me.txtMaterial.Enabled = False
                     Me.numHeight.Enabled = False
@@ -100,7 +100,7 @@ Public Class ctlLayer
                     Me.picAccept.Visible = False
                     Me.picReject.Visible = True
 
-                Case 2 'NoEdit
+                Case cwPropsForm.ViewMode.EditInSitu 'NoEdit
                     Me.txtName.Enabled = False
                     Me.txtMaterial.Enabled = False
                     Me.numHeight.Enabled = False

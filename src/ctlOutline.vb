@@ -157,7 +157,7 @@ Public Class ctlOutline
         ' Set the preview mode from the passed parameter.
         lDisplayMode = DisplayMode
         Select Case lDisplayMode
-            Case 1 ' EDMD Mode
+            Case cwPropsForm.ViewMode.View ' EDMD Mode
                 txtIdentifier.Enabled = False
                 cboOwner.Enabled = False
                 cboFilter.Enabled = False
@@ -167,7 +167,7 @@ Public Class ctlOutline
                 picReject.Visible = True
                 pnlEDMDLabel.Visible = True
                 pnlEDMDValues.Visible = True
-            Case 2 ' EDMD Reassign Mode
+            Case cwPropsForm.ViewMode.EditInSitu ' EDMD Reassign Mode
                 txtIdentifier.Enabled = False
                 cboOwner.Enabled = False
                 cboFilter.Enabled = False
@@ -290,7 +290,7 @@ ErrorHandler:
         ' Thickness is editable only for these three types, and only in normal mode. VerifyData
         ' writes it only while the control is enabled.
         If objOutline.Type = clsBaseComponent.ComponentType.cmpOtherOutline Or objOutline.Type = clsBaseComponent.ComponentType.cmpCompKeepOut Or objOutline.Type = clsBaseComponent.ComponentType.cmpCompKeepIn Then
-            If lDisplayMode = 0 Then numHeight.Enabled = True Else numHeight.Enabled = False
+            If lDisplayMode = cwPropsForm.ViewMode.Edit Then numHeight.Enabled = True Else numHeight.Enabled = False
         Else
             numHeight.Enabled = False
         End If

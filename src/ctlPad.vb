@@ -79,7 +79,7 @@ Public Class ctlPad
             objRevision = objRevisionIn
             lPadNoIn = PadNoIn
             Select Case DisplayMode
-                Case 1
+                Case cwPropsForm.ViewMode.View
                     txtPadName.Enabled = False
                     cboFilter.Enabled = False
                     cboPadType.Enabled = False
@@ -87,7 +87,7 @@ Public Class ctlPad
                     chkTestPoint.Enabled = False
                     picAccept.Visible = False
                     picReject.Visible = True
-                Case 2
+                Case cwPropsForm.ViewMode.EditInSitu
                     txtPadName.Enabled = False
                     cboFilter.Enabled = False
                     cboPadType.Enabled = False

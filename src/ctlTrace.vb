@@ -59,12 +59,12 @@ Public Class ctlTrace
                   lTraceNoIn = TraceNoIn
 
                   Select Case DisplayMode
-                        Case 1 'CommandMode.DisplayMode
+                        Case cwPropsForm.ViewMode.View 'CommandMode.DisplayMode
                               txtTraceName.Enabled = False
                               cboFilter.Enabled = False
                               picAccept.Visible = False
                               picReject.Visible = True
-                        Case 2 'CommandMode.TraceMode
+                        Case cwPropsForm.ViewMode.EditInSitu 'CommandMode.TraceMode
                               txtTraceName.Enabled = False
                               cboFilter.Enabled = False
                               picAccept.Visible = False

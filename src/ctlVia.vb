@@ -115,10 +115,10 @@ Public Class ctlVia
 
             ' Modes 1 and 2 show only reject; any other mode shows both.
             Select Case DisplayMode
-                Case 1
+                Case cwPropsForm.ViewMode.View
                     Me.picAccept.Visible = False
                     Me.picReject.Visible = True
-                Case 2
+                Case cwPropsForm.ViewMode.EditInSitu
                     Me.picAccept.Visible = False
                     Me.picReject.Visible = True
                 Case Else
