@@ -274,14 +274,8 @@ Public Class clsLayer
       Informational = 0
       Included = 1
       kElectrical = 1
-      eTOP_COPPER_LAYER = 1
-      SMT = 1
-      PLANE = 1
       Excluded = 2
       kNonElectrical = 2
-      eBOTTOM_COPPER_LAYER = 2
-      Split = 2
-      DIELECTRIC = 2
    End Enum
 
    Public name As String = ""

@@ -108,9 +108,9 @@ Public Class ctlFilledArea
                 ' The layer comes from the lowest layer of the first extrusion. Its type only
                 ' chooses the suffix, so any type other than 1 or 2 gets the general label.
                 Select Case (objRevision.objECAD.Layers(objFilledArea.Shape.Extrusions(0).zMinLayer).type)
-                    Case 1
+                    Case cwUDTDEF.clsLayer.layerType.kElectrical
                         txtLayer.Text = objRevision.objECAD.Layers(objFilledArea.Shape.Extrusions(0).zMinLayer).name & " (" & langStr(1505) & ")"
-                    Case 2
+                    Case cwUDTDEF.clsLayer.layerType.kNonElectrical
                         txtLayer.Text = objRevision.objECAD.Layers(objFilledArea.Shape.Extrusions(0).zMinLayer).name & " (" & langStr(1506) & ")"
                     Case Else
                         txtLayer.Text = objRevision.objECAD.Layers(objFilledArea.Shape.Extrusions(0).zMinLayer).name & " (" & langStr(949) & ")"

@@ -341,9 +341,9 @@ Public Class ctlInstance
         Dim strLayers(objRevision.objECAD.nLayers - 1) As String
         For indx As Integer = 0 To objRevision.objECAD.nLayers - 1
             Select Case objRevision.objECAD.Layers.Item(indx).type
-                Case clsLayer.layerType.eBOTTOM_COPPER_LAYER
+                Case clsLayer.layerType.kNonElectrical
                     strLayers(indx) = objRevision.objECAD.Layers.Item(indx).name & " (" & cwLanguage.clsLanguage.langStr(1506) & ")"
-                Case clsLayer.layerType.eTOP_COPPER_LAYER
+                Case clsLayer.layerType.kElectrical
                     strLayers(indx) = objRevision.objECAD.Layers.Item(indx).name & " (" & cwLanguage.clsLanguage.langStr(1505) & ")"
                 Case Else
                     strLayers(indx) = objRevision.objECAD.Layers.Item(indx).name & " (" & cwLanguage.clsLanguage.langStr(949) & ")"

@@ -139,9 +139,9 @@ Public Class ctlPad
                 ' only picks the suffix text.
                 Select Case objRevision.objECAD.Layers(objPad.Shape.Extrusions(0).zMinLayer).type
 
-                    Case clsLayer.layerType.SMT
+                    Case clsLayer.layerType.kElectrical
                         txtLayer.Text = objRevision.objECAD.Layers(objPad.Shape.Extrusions(0).zMinLayer).name + " (" + clsLanguage.langStr(1505) + ")"
-                    Case clsLayer.layerType.Split
+                    Case clsLayer.layerType.kNonElectrical
                         txtLayer.Text = objRevision.objECAD.Layers(objPad.Shape.Extrusions(0).zMinLayer).name + " (" + clsLanguage.langStr(1506) + ")"
                     Case Else
                         '.... layer for thru hole pads 

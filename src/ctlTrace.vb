@@ -92,9 +92,9 @@ Public Class ctlTrace
                         ' The layer shown comes from the zMinLayer of the first extrusion only,
                         ' with a suffix chosen by that layer's type.
                         Select Case objRevision.objECAD.Layers(objRevision.objECAD.Boards(0).Traces(TraceNoIn).Shape.Extrusions(0).zMinLayer).type
-                            Case clsLayer.layerType.PLANE
+                            Case clsLayer.layerType.kElectrical
                                 txtLayer.Text = objRevision.objECAD.Layers(objRevision.objECAD.Boards(0).Traces(TraceNoIn).Shape.Extrusions(0).zMinLayer).name + " (" + clsLanguage.langStr(1505) + ")"
-                            Case clsLayer.layerType.DIELECTRIC
+                            Case clsLayer.layerType.kNonElectrical
                                 txtLayer.Text = objRevision.objECAD.Layers(objRevision.objECAD.Boards(0).Traces(TraceNoIn).Shape.Extrusions(0).zMinLayer).name + " (" + clsLanguage.langStr(1506) + ")"
                             Case Else
                                 txtLayer.Text = objRevision.objECAD.Layers(objRevision.objECAD.Boards(0).Traces(TraceNoIn).Shape.Extrusions(0).zMinLayer).name + " (" + clsLanguage.langStr(949) + ")" 'Planar Metal
