@@ -32,9 +32,9 @@ Partial Public Class ctlGroup
    ''' </summary>
    Private Sub AddOutlineInfo(ByRef objKeepout As clsKeepout, ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvOutlines.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshOutlineInfo(nItem, objKeepout)
+      Dim lvItem As ListViewItem = lvOutlines.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshOutlineInfo(lvItem, objKeepout)
 
    End Sub
 
@@ -149,9 +149,9 @@ Partial Public Class ctlGroup
 
    Private Sub AddPadInfo(ByRef objPad As clsPad, ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvPads.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshPadInfo(nItem, objPad)
+      Dim lvItem As ListViewItem = lvPads.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshPadInfo(lvItem, objPad)
 
    End Sub
 
@@ -211,9 +211,9 @@ Partial Public Class ctlGroup
 
    Private Sub AddFilledAreasInfo(ByRef objFilledArea As clsFilledArea, ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvFilledAreas.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshFilledAreasInfo(nItem, objFilledArea)
+      Dim lvItem As ListViewItem = lvFilledAreas.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshFilledAreasInfo(lvItem, objFilledArea)
 
    End Sub
 
@@ -252,9 +252,9 @@ Partial Public Class ctlGroup
    Private Sub AddViasInfo(ByVal objVia As clsVia, _
                            ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvVias.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshViasInfo(nItem, objVia)
+      Dim lvItem As ListViewItem = lvVias.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshViasInfo(lvItem, objVia)
 
    End Sub
 
@@ -276,7 +276,7 @@ Partial Public Class ctlGroup
       lvItem.SubItems.Add(Math.Round(objVia.Ypos / ConvFactor, 4))
 
       ' Column 4
-      Dim bHoleProcessed As Boolean = False
+      Dim bDiameterAdded As Boolean = False
       ' Only extrusions 0 and 1 are examined, and only when the shape has at least two. Otherwise
       ' the hole diameter column falls back to "0" below.
       For i As Integer = 0 To objVia.Shape.nExtrusions
@@ -285,49 +285,49 @@ Partial Public Class ctlGroup
             If objVia.Shape.Extrusions(i).nLineSegments = 1 Then
                ' The flag makes sure exactly one hole value is added, even if both of the first
                ' two extrusions are holes.
-               If bHoleProcessed = False Then
+               If bDiameterAdded = False Then
                   ' A single line segment is read as a round hole. Example: Diameter 0.5 with
                   ' ConvFactor 25.4 gives 0.5 / 25.4 = 0.019685, shown as 0.0197.
                   lvItem.SubItems.Add(Math.Round(objVia.Shape.Extrusions(i).LineSegments(0).Diameter / ConvFactor, 4))
-                  bHoleProcessed = True
+                  bDiameterAdded = True
                End If
             Else
-               If bHoleProcessed = False Then
+               If bDiameterAdded = False Then
                   lvItem.SubItems.Add("0")
-                  bHoleProcessed = True
+                  bDiameterAdded = True
                End If
             End If
          End If
       Next
 
       ' Adds the "0" when no hole was found, so the columns after it keep their positions.
-      If bHoleProcessed = False Then
+      If bDiameterAdded = False Then
          lvItem.SubItems.Add("0")
       End If
 
 
       ' Column 5
-      bHoleProcessed = False
+      bDiameterAdded = False
       ' Same scan as column 4, but it takes the first non-hole extrusion among indices 0 and 1.
       For i As Integer = 0 To objVia.Shape.nExtrusions
          If i < 2 And objVia.Shape.nExtrusions >= 2 AndAlso objVia.Shape.Extrusions(i).ExtrudeType <> clsExtrusion.enmExtrudeType.kcHole Then
             If objVia.Shape.Extrusions(i).nLineSegments = 1 Then
-               If bHoleProcessed = False Then
+               If bDiameterAdded = False Then
                   lvItem.SubItems.Add(Math.Round(objVia.Shape.Extrusions(i).LineSegments(0).Diameter / ConvFactor, 4))
-                  bHoleProcessed = True
+                  bDiameterAdded = True
                End If
             Else
                ' Polygons
-               If bHoleProcessed = False Then
+               If bDiameterAdded = False Then
                   lvItem.SubItems.Add("0")
-                  bHoleProcessed = True
+                  bDiameterAdded = True
                End If
             End If
          End If
       Next
 
       ' Adds the placeholder when no land extrusion was found, so columns 6 to 10 stay aligned.
-      If bHoleProcessed = False Then
+      If bDiameterAdded = False Then
          lvItem.SubItems.Add("0")
       End If
 
@@ -389,9 +389,9 @@ Partial Public Class ctlGroup
    ''' </summary>
    Private Sub AddBoardOutlinesInfo(ByRef objRevision As clsRevision, ByRef objExtrusion As clsExtrusion, ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvBoardOutlines.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshBoardOutlinesInfo(nItem, objRevision, objExtrusion)
+      Dim lvItem As ListViewItem = lvBoardOutlines.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshBoardOutlinesInfo(lvItem, objRevision, objExtrusion)
 
    End Sub
 
@@ -430,9 +430,9 @@ Partial Public Class ctlGroup
 
    Private Sub AddTracesInfo(ByRef objTrace As clsTrace, ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvTraces.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshTracesInfo(nItem, objTrace)
+      Dim lvItem As ListViewItem = lvTraces.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshTracesInfo(lvItem, objTrace)
 
    End Sub
 
@@ -463,9 +463,9 @@ Partial Public Class ctlGroup
 
    Private Sub AddLayersInfo(ByRef objLayer As clsLayer, ByRef objSelectedItem As clsSelectedItem)
 
-      Dim nItem As ListViewItem = lvLayers.Items.Add("")
-      nItem.Tag = objSelectedItem
-      RefreshLayersInfo(nItem, objLayer)
+      Dim lvItem As ListViewItem = lvLayers.Items.Add("")
+      lvItem.Tag = objSelectedItem
+      RefreshLayersInfo(lvItem, objLayer)
 
    End Sub
 

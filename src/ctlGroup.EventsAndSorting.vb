@@ -309,18 +309,18 @@ Friend Class ListViewCompare
                 Case "CI", "CK", "OO"
                     '---Compare them.
                     If m_ColumnNumber = 3 Then
-                        Dim iValueX, iValueY As Double
-                        iValueX = CDbl(string_x)
-                        iValueY = CDbl(string_y)
+                        Dim dValueX, dValueY As Double
+                        dValueX = CDbl(string_x)
+                        dValueY = CDbl(string_y)
                         ' Never returns 0: equal values give -1 ascending and 1 descending.
                         If m_SortOrder = SortOrder.Ascending Then
-                            If iValueX > iValueY Then
+                            If dValueX > dValueY Then
                                 Return 1
                             Else
                                 Return -1
                             End If
                         Else
-                            If iValueX > iValueY Then
+                            If dValueX > dValueY Then
                                 Return -1
                             Else
                                 Return 1

@@ -18,53 +18,53 @@ Partial Public Class ctlGroup
 
         Dim SelectedItemInfo As cwUDTDEF.clsSelectedItem
         Dim i As Integer
-        Dim chkHole As cwUDTDEF.clsHole
-        Dim nHoles As Integer
-        Dim chkItem As System.Windows.Forms.ListViewItem
-        Dim chkComponent As cwUDTDEF.clsInstance
-        Dim chkNote As cwUDTDEF.clsNote
-        Dim chkTrace As cwUDTDEF.clsTrace
-        Dim chkKeepout As cwUDTDEF.clsKeepout
-        Dim chkPad As cwUDTDEF.clsPad
-        Dim chkFilledArea As cwUDTDEF.clsFilledArea
-        Dim chkVia As cwUDTDEF.clsVia
-        Dim chkLayer As cwUDTDEF.clsLayer
+        Dim objHole As cwUDTDEF.clsHole
+        Dim nItems As Integer
+        Dim lvItem As System.Windows.Forms.ListViewItem
+        Dim objInstance As cwUDTDEF.clsInstance
+        Dim objNote As cwUDTDEF.clsNote
+        Dim objTrace As cwUDTDEF.clsTrace
+        Dim objKeepout As cwUDTDEF.clsKeepout
+        Dim objPad As cwUDTDEF.clsPad
+        Dim objFilledArea As cwUDTDEF.clsFilledArea
+        Dim objVia As cwUDTDEF.clsVia
+        Dim objLayer As cwUDTDEF.clsLayer
 
         If tabControl.Contains(tbNonPlated) Then
 
-            nHoles = lvNonPlated.Items.Count
+            nItems = lvNonPlated.Items.Count
             ' Items are 0-based, hence i - 1. An empty list skips the loop.
-            For i = 1 To nHoles
+            For i = 1 To nItems
                 ' Tag is Object, and with Option Strict Off it is converted at run time, so a row
                 ' whose Tag is not a clsSelectedItem throws InvalidCastException here.
                 SelectedItemInfo = lvNonPlated.Items(i - 1).Tag
-                chkHole = objRevisions.ReturnAsHole(SelectedItemInfo)
-                chkItem = lvNonPlated.Items(i - 1)
-                RefreshHoleInfo(chkItem, chkHole, False)
+                objHole = objRevisions.ReturnAsHole(SelectedItemInfo)
+                lvItem = lvNonPlated.Items(i - 1)
+                RefreshHoleInfo(lvItem, objHole, False)
             Next i
 
         End If
 
         If tabControl.Contains(tbPlated) Then
 
-            nHoles = lvPlated.Items.Count
-            For i = 1 To nHoles
+            nItems = lvPlated.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvPlated.Items(i - 1).Tag
-                chkHole = objRevisions.ReturnAsHole(SelectedItemInfo)
-                chkItem = lvPlated.Items(i - 1)
-                RefreshHoleInfo(chkItem, chkHole, True)
+                objHole = objRevisions.ReturnAsHole(SelectedItemInfo)
+                lvItem = lvPlated.Items(i - 1)
+                RefreshHoleInfo(lvItem, objHole, True)
             Next i
 
         End If
 
         If tabControl.Contains(tbComponents) Then
 
-            nHoles = lvComponents.Items.Count
-            For i = 1 To nHoles
+            nItems = lvComponents.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvComponents.Items(i - 1).Tag
-                chkComponent = objRevisions.ReturnAsComponentInstance(SelectedItemInfo)
-                chkItem = lvComponents.Items(i - 1)
-                RefreshInstanceInfo(chkItem, chkComponent)
+                objInstance = objRevisions.ReturnAsComponentInstance(SelectedItemInfo)
+                lvItem = lvComponents.Items(i - 1)
+                RefreshInstanceInfo(lvItem, objInstance)
 
             Next i
 
@@ -72,84 +72,84 @@ Partial Public Class ctlGroup
 
         If tabControl.Contains(tbAnnotations) Then
 
-            nHoles = lvAnnotations.Items.Count
-            For i = 1 To nHoles
+            nItems = lvAnnotations.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvAnnotations.Items(i - 1).Tag
-                chkNote = objRevisions.ReturnAsAnnotation(SelectedItemInfo)
-                chkItem = lvAnnotations.Items(i - 1)
-                RefreshAnnotationInfo(chkItem, chkNote)
+                objNote = objRevisions.ReturnAsAnnotation(SelectedItemInfo)
+                lvItem = lvAnnotations.Items(i - 1)
+                RefreshAnnotationInfo(lvItem, objNote)
             Next i
 
         End If
 
         If tabControl.Contains(tbOutlines) Then
 
-            nHoles = lvOutlines.Items.Count
-            For i = 1 To nHoles
+            nItems = lvOutlines.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvOutlines.Items(i - 1).Tag
-                chkKeepout = objRevisions.ReturnAsKeepout(SelectedItemInfo)
-                chkItem = lvOutlines.Items(i - 1)
-                RefreshOutlineInfo(chkItem, chkKeepout)
+                objKeepout = objRevisions.ReturnAsKeepout(SelectedItemInfo)
+                lvItem = lvOutlines.Items(i - 1)
+                RefreshOutlineInfo(lvItem, objKeepout)
             Next i
 
         End If
 
         If tabControl.Contains(tbPads) Then
 
-            nHoles = lvPads.Items.Count
-            For i = 1 To nHoles
+            nItems = lvPads.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvPads.Items(i - 1).Tag
-                chkPad = objRevisions.ReturnAsPad(SelectedItemInfo)
-                chkItem = lvPads.Items(i - 1)
-                RefreshPadInfo(chkItem, chkPad)
+                objPad = objRevisions.ReturnAsPad(SelectedItemInfo)
+                lvItem = lvPads.Items(i - 1)
+                RefreshPadInfo(lvItem, objPad)
             Next i
 
         End If
 
         If tabControl.Contains(tbFilledAreas) Then
 
-            nHoles = lvFilledAreas.Items.Count
-            For i = 1 To nHoles
+            nItems = lvFilledAreas.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvFilledAreas.Items(i - 1).Tag
-                chkFilledArea = objRevisions.ReturnAsFilledArea(SelectedItemInfo)
-                chkItem = lvFilledAreas.Items(i - 1)
-                RefreshFilledAreasInfo(chkItem, chkFilledArea)
+                objFilledArea = objRevisions.ReturnAsFilledArea(SelectedItemInfo)
+                lvItem = lvFilledAreas.Items(i - 1)
+                RefreshFilledAreasInfo(lvItem, objFilledArea)
             Next i
 
         End If
 
         If tabControl.Contains(tbVias) Then
 
-            nHoles = lvVias.Items.Count
-            For i = 1 To nHoles
+            nItems = lvVias.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvVias.Items(i - 1).Tag
-                chkVia = objRevisions.ReturnAsVia(SelectedItemInfo)
-                chkItem = lvVias.Items(i - 1)
-                RefreshViasInfo(chkItem, chkVia)
+                objVia = objRevisions.ReturnAsVia(SelectedItemInfo)
+                lvItem = lvVias.Items(i - 1)
+                RefreshViasInfo(lvItem, objVia)
             Next i
 
         End If
 
         If tabControl.Contains(tbTraces) Then
 
-            nHoles = lvTraces.Items.Count
-            For i = 1 To nHoles
+            nItems = lvTraces.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvTraces.Items(i - 1).Tag
-                chkTrace = objRevisions.ReturnAsTrace(SelectedItemInfo)
-                chkItem = lvTraces.Items(i - 1)
-                RefreshTracesInfo(chkItem, chkTrace)
+                objTrace = objRevisions.ReturnAsTrace(SelectedItemInfo)
+                lvItem = lvTraces.Items(i - 1)
+                RefreshTracesInfo(lvItem, objTrace)
             Next i
 
         End If
 
         If tabControl.Contains(tbLayers) Then
 
-            nHoles = lvLayers.Items.Count
-            For i = 1 To nHoles
+            nItems = lvLayers.Items.Count
+            For i = 1 To nItems
                 SelectedItemInfo = lvLayers.Items(i - 1).Tag
-                chkLayer = objRevisions.ReturnAsLayer(SelectedItemInfo)
-                chkItem = lvLayers.Items(i - 1)
-                RefreshLayersInfo(chkItem, chkLayer)
+                objLayer = objRevisions.ReturnAsLayer(SelectedItemInfo)
+                lvItem = lvLayers.Items(i - 1)
+                RefreshLayersInfo(lvItem, objLayer)
             Next i
 
         End If
@@ -355,16 +355,16 @@ Partial Public Class ctlGroup
     ''' </summary>
     Private Sub AddHoleInfo(ByRef objHole As cwUDTDEF.clsHole, ByRef objSelectedItem As cwUDTDEF.clsSelectedItem, ByVal Plated As Boolean)
 
-        Dim chkItem As System.Windows.Forms.ListViewItem
+        Dim lvItem As System.Windows.Forms.ListViewItem
 
         If Plated Then
-            chkItem = lvPlated.Items.Add("")
-            chkItem.Tag = objSelectedItem
-            RefreshHoleInfo(chkItem, objHole, Plated)
+            lvItem = lvPlated.Items.Add("")
+            lvItem.Tag = objSelectedItem
+            RefreshHoleInfo(lvItem, objHole, Plated)
         Else
-            chkItem = lvNonPlated.Items.Add("")
-            chkItem.Tag = objSelectedItem
-            RefreshHoleInfo(chkItem, objHole, Plated)
+            lvItem = lvNonPlated.Items.Add("")
+            lvItem.Tag = objSelectedItem
+            RefreshHoleInfo(lvItem, objHole, Plated)
         End If
 
     End Sub
@@ -452,12 +452,12 @@ Partial Public Class ctlGroup
     ''' </summary>
     Private Sub AddInstanceInfo(ByRef objComponent As cwUDTDEF.clsComponent, ByRef objSelectedItem As cwUDTDEF.clsSelectedItem)
 
-        Dim intCommpnt As Integer
-        Dim chkItem As System.Windows.Forms.ListViewItem
+        Dim intInstance As Integer
+        Dim lvItem As System.Windows.Forms.ListViewItem
         Dim objSelection As cwUDTDEF.clsSelectedItem
 
-        For intCommpnt = 0 To objComponent.nInstances - 1
-            chkItem = lvComponents.Items.Add("")
+        For intInstance = 0 To objComponent.nInstances - 1
+            lvItem = lvComponents.Items.Add("")
             ' Each row gets its own clsSelectedItem so rows never share one Tag. instID is 1-based
             ' while Instances is 0-based: with nInstances 3, the rows carry instID 1, 2, 3 and
             ' show Instances(0), (1), (2).
@@ -465,10 +465,10 @@ Partial Public Class ctlGroup
             objSelection.cptID = objSelectedItem.cptID
             objSelection.nodeType = objSelectedItem.nodeType
             objSelection.revisionID = objSelectedItem.revisionID
-            objSelection.instID = intCommpnt + 1
-            chkItem.Tag = objSelection
-            RefreshInstanceInfo(chkItem, objComponent.Instances(intCommpnt))
-        Next intCommpnt
+            objSelection.instID = intInstance + 1
+            lvItem.Tag = objSelection
+            RefreshInstanceInfo(lvItem, objComponent.Instances(intInstance))
+        Next intInstance
 
     End Sub
 
@@ -551,11 +551,11 @@ Partial Public Class ctlGroup
     ''' </summary>
     Private Sub AddAnnotationInfo(ByRef objNote As cwUDTDEF.clsNote, ByRef objSelectedItem As cwUDTDEF.clsSelectedItem)
 
-        Dim chkItem As System.Windows.Forms.ListViewItem
+        Dim lvItem As System.Windows.Forms.ListViewItem
 
-        chkItem = lvAnnotations.Items.Add("")
-        chkItem.Tag = objSelectedItem
-        RefreshAnnotationInfo(chkItem, objNote)
+        lvItem = lvAnnotations.Items.Add("")
+        lvItem.Tag = objSelectedItem
+        RefreshAnnotationInfo(lvItem, objNote)
 
     End Sub
 
