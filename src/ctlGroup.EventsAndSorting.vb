@@ -219,7 +219,7 @@ Partial Public Class ctlGroup
 
         ' A hidden list is left unsorted and SortingColumn keeps its old value.
         If ListViewToSort.Visible Then
-            new_sorting_column = CType(ListViewToSort.Columns(ColumnToSort), ColumnHeader)
+            new_sorting_column = ListViewToSort.Columns(ColumnToSort)
 
             ' The very first sort is ascending.
             If SortingColumn Is Nothing Then

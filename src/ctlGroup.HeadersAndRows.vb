@@ -406,8 +406,8 @@ Partial Public Class ctlGroup
 
         ' An associated instance takes precedence over a part name. With neither, langStr(421) is
         ' shown.
-        If ((objHole.AssociatedInstance Is Nothing)) Then
-            If (objHole.AssociatedPart = "") Then
+        If objHole.AssociatedInstance Is Nothing Then
+            If objHole.AssociatedPart = "" Then
                 lvItem.SubItems.Add(langStr(421))
             Else
                 lvItem.SubItems.Add(objHole.AssociatedPart)

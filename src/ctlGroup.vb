@@ -168,7 +168,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbPlated
                      HighlightLastInstance(lvPlated, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "CO" 'Component
                   If Not tabControl.Contains(tbComponents) Then tabControl.TabPages.Insert(0, tbComponents)
@@ -201,7 +201,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbComponents
                      HighlightLastInstance(lvComponents, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "NN" 'Notes
                   If Not tabControl.Contains(tbAnnotations) Then tabControl.TabPages.Insert(0, tbAnnotations)
@@ -234,7 +234,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbAnnotations
                      HighlightLastInstance(lvAnnotations, lShowPositionInfo)
-                  End If:
+                  End If
 
                ' All these keepout and outline kinds share one list. The nodeType stays on each
                ' record so the rows can be told apart.
@@ -244,7 +244,6 @@ Partial Public Class ctlGroup
                   , "UG"
                   If Not tabControl.Contains(tbOutlines) Then tabControl.TabPages.Insert(0, tbOutlines)
                   SetUpOutlineHeaders(objRevisions.selectedItems(v).nodeType)
-                  Dim objKO As clsKeepout
                   If nCPTID = -1 Then
                      If nRevision < 2 Then
                         ' The count is per kind, so "all" lists only keepouts matching this item's
@@ -257,8 +256,7 @@ Partial Public Class ctlGroup
                            ' Keepout rows come from ReturnAsKeepout with the built record, not
                            ' from a board array read here. objRevisionsIn is the same object as
                            ' objRevisions after the assignment at the top.
-                           objKO = objRevisionsIn.ReturnAsKeepout(objSel)
-                           AddOutlineInfo(objKO, objSel)
+                           AddOutlineInfo(objRevisionsIn.ReturnAsKeepout(objSel), objSel)
                         Next
                      Else
                         For i As Integer = 0 To objRevisions.Revisions(nRevision - 2).objECAD.Boards(0).nKeepoutsOfType(objRevisions.selectedItems(v).nodeType) - 1
@@ -266,21 +264,19 @@ Partial Public Class ctlGroup
                            objSel.nodeType = objRevisions.selectedItems(v).nodeType
                            objSel.revisionID = objRevisions.selectedItems(v).revisionID
                            objSel.cptID = i + 1
-                           objKO = objRevisionsIn.ReturnAsKeepout(objSel)
-                           AddOutlineInfo(objKO, objSel)
+                           AddOutlineInfo(objRevisionsIn.ReturnAsKeepout(objSel), objSel)
                         Next
                      End If
                   Else
                      ' Unlike the other types, a single keepout has no revision branch here. The
                      ' selected item is passed with its own revisionID.
-                     objKO = objRevisionsIn.ReturnAsKeepout(objRevisions.selectedItems(v))
-                     AddOutlineInfo(objKO, objRevisions.selectedItems(v))
+                     AddOutlineInfo(objRevisionsIn.ReturnAsKeepout(objRevisions.selectedItems(v)), objRevisions.selectedItems(v))
                   End If
 
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbOutlines
                      HighlightLastInstance(lvOutlines, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "PD" 'Pads
                   If Not tabControl.Contains(tbPads) Then tabControl.TabPages.Insert(0, tbPads)
@@ -313,7 +309,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbPads
                      HighlightLastInstance(lvPads, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "FA" 'Filled Areas
                   If Not tabControl.Contains(tbFilledAreas) Then tabControl.TabPages.Insert(0, tbFilledAreas)
@@ -346,7 +342,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbFilledAreas
                      HighlightLastInstance(lvFilledAreas, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "VA" 'Vias
                   If Not tabControl.Contains(tbVias) Then tabControl.TabPages.Insert(0, tbVias)
@@ -379,7 +375,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbVias
                      HighlightLastInstance(lvVias, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "TR" 'Traces
                   If Not tabControl.Contains(tbTraces) Then tabControl.TabPages.Insert(0, tbTraces)
@@ -412,7 +408,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbTraces
                      HighlightLastInstance(lvTraces, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "LY" 'Layers
                   If Not tabControl.Contains(tbLayers) Then tabControl.TabPages.Insert(0, tbLayers)
@@ -447,7 +443,7 @@ Partial Public Class ctlGroup
                   If v = objRevisions.nSelectedItems - 1 Then
                      tabControl.SelectedTab = tbLayers
                      HighlightLastInstance(lvLayers, lShowPositionInfo)
-                  End If:
+                  End If
 
                Case "BO"
                   If Not tabControl.Contains(tbBoardOutlines) Then tabControl.TabPages.Insert(0, tbBoardOutlines)
