@@ -443,7 +443,7 @@ Public Class ctlInstance
     Private Sub UpdateConfigs(ByVal PartFileName As String, ByVal ConfigName As String)
         ' Indexes ConfigValues in step with ConfigNames, so ConfigValues needs at least as many
         ' items as ConfigNames.
-        Dim NextConfig As Integer = 0
+        Dim ConfigIndex As Integer = 0
         Dim SelectedConfig = -1
         Verify = False
         cboConfig.Items.Clear()
@@ -455,10 +455,10 @@ Public Class ctlInstance
                         ' The string value is converted to a number for the subtraction. A match
                         ' is anything within 0.01 in stored units, and a later match replaces an
                         ' earlier one. For example, with height 1.6, a value of "1.605" matches.
-                        If (Math.Abs(CStr(objRevision.objECAD.Boards(0).Components(CptNo).ConfigValues.Item(NextConfig)) - objRevision.objECAD.Boards(0).Components(CptNo).Instances(InstNo).InstanceHeight) < 0.01) Then
-                            SelectedConfig = NextConfig
+                        If (Math.Abs(objRevision.objECAD.Boards(0).Components(CptNo).ConfigValues.Item(ConfigIndex) - objRevision.objECAD.Boards(0).Components(CptNo).Instances(InstNo).InstanceHeight) < 0.01) Then
+                            SelectedConfig = ConfigIndex
                         End If
-                        NextConfig = NextConfig + 1
+                        ConfigIndex = ConfigIndex + 1
                     Next Config
                 End If
             End If
@@ -551,8 +551,7 @@ Public Class ctlInstance
         ' Empty or non-numeric text leaves the stored height unchanged. Otherwise the text goes
         ' through VB's implicit conversion to Double.
         If txtHeight.Text.Length <> 0 And IsNumeric(txtHeight.Text) Then
-            Dim HeightGiven As Double = Me.txtHeight.Text
-            objRevision.objECAD.Boards(0).Components(CptNo).Instances(InstNo).InstanceHeight = HeightGiven
+            objRevision.objECAD.Boards(0).Components(CptNo).Instances(InstNo).InstanceHeight = Me.txtHeight.Text
         End If
         'Raise Event to notify zpos/z variables updated in changes form
         RaiseEvent Recalculated(RefDesChanged)
@@ -603,7 +602,7 @@ Public Class ctlInstance
         If Verify = True Then dirty = True
     End Sub
 
-    Private Sub numCptZ_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numOffset.ValueChanged
+    Private Sub numOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numOffset.ValueChanged
         If Verify And Not objRevision Is Nothing Then UpdateObjECAD(False)
         If Verify = True Then dirty = True
         ' ZAbs is read back from the model after the write, so it reflects the new offset.
@@ -665,8 +664,8 @@ Public Class ctlInstance
     ''' Only a reject can discard. The prompt asks whether to keep the changes, and answering No
     ''' restores the snapshot.
     ''' </summary>
-    Private Sub CloseForm(ByVal disgardChanges As Boolean)
-        If disgardChanges Then
+    Private Sub CloseForm(ByVal discardChanges As Boolean)
+        If discardChanges Then
             If dirty Then
                 If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                     'dont save changes

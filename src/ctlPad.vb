@@ -33,25 +33,25 @@ Public Class ctlPad
         lblLayer.Text = clsLanguage.langStr(1501)
 
         ' Index 0 must mean filtered in and index 1 filtered out, to match LoadUDT and VerifyData.
-        Dim cboString(1) As String
-        cboString(0) = clsLanguage.langStr(423)
-        cboString(1) = clsLanguage.langStr(422)
+        Dim strFilter(1) As String
+        strFilter(0) = clsLanguage.langStr(423)
+        strFilter(1) = clsLanguage.langStr(422)
         ' Clears the designer's fixed items, so the translated text replaces them rather than
         ' being added to them.
         cboFilter.Items.Clear()
-        cboFilter.Items.AddRange(cboString)
+        cboFilter.Items.AddRange(strFilter)
 
         ' Six entries are required, in the order Unspecified, Bondwire, Connector, Pin, Test, Via,
         ' because the pad type is stored by list position.
-        Dim cboString2(5) As String
-        cboString2(0) = clsLanguage.langStr(455)
-        cboString2(1) = clsLanguage.langStr(452)
-        cboString2(2) = clsLanguage.langStr(453)
-        cboString2(3) = clsLanguage.langStr(444)
-        cboString2(4) = clsLanguage.langStr(454)
-        cboString2(5) = clsLanguage.langStr(446)
+        Dim strPadType(5) As String
+        strPadType(0) = clsLanguage.langStr(455)
+        strPadType(1) = clsLanguage.langStr(452)
+        strPadType(2) = clsLanguage.langStr(453)
+        strPadType(3) = clsLanguage.langStr(444)
+        strPadType(4) = clsLanguage.langStr(454)
+        strPadType(5) = clsLanguage.langStr(446)
         cboPadType.Items.Clear()
-        cboPadType.Items.AddRange(cboString2)
+        cboPadType.Items.AddRange(strPadType)
 
         ToolTip1.SetToolTip(lblPadName, clsLanguage.langStr(448))
         ToolTip1.SetToolTip(lblFilter, clsLanguage.langStr(420))
