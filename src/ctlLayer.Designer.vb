@@ -28,8 +28,8 @@ Partial Class ctlLayer
         Me.picAccept = New System.Windows.Forms.PictureBox()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
-        Me.lblzMax = New System.Windows.Forms.Label()
         Me.lblzMin = New System.Windows.Forms.Label()
+        Me.lblzMax = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lblName = New System.Windows.Forms.Label()
         Me.lblMaterial = New System.Windows.Forms.Label()
@@ -93,8 +93,8 @@ Partial Class ctlLayer
         'SplitContainer1.Panel1
         '
         Me.SplitContainer1.Panel1.BackColor = System.Drawing.Color.Transparent
-        Me.SplitContainer1.Panel1.Controls.Add(Me.lblzMax)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblzMin)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.lblzMax)
         Me.SplitContainer1.Panel1.Controls.Add(Me.Panel1)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblName)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblMaterial)
@@ -115,31 +115,31 @@ Partial Class ctlLayer
         Me.SplitContainer1.SplitterWidth = 2
         Me.SplitContainer1.TabIndex = 31
         '
-        'lblzMax
-        '
-        Me.lblzMax.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
-                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblzMax.AutoEllipsis = True
-        Me.lblzMax.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblzMax.Location = New System.Drawing.Point(2, 91)
-        Me.lblzMax.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.lblzMax.Name = "lblzMax"
-        Me.lblzMax.Size = New System.Drawing.Size(124, 21)
-        Me.lblzMax.TabIndex = 42
-        Me.lblzMax.Text = "Start Height (mm)"
-        '
         'lblzMin
         '
         Me.lblzMin.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblzMin.AutoEllipsis = True
         Me.lblzMin.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblzMin.Location = New System.Drawing.Point(2, 119)
+        Me.lblzMin.Location = New System.Drawing.Point(2, 91)
         Me.lblzMin.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.lblzMin.Name = "lblzMin"
         Me.lblzMin.Size = New System.Drawing.Size(124, 21)
-        Me.lblzMin.TabIndex = 41
-        Me.lblzMin.Text = "End Height (mm)"
+        Me.lblzMin.TabIndex = 42
+        Me.lblzMin.Text = "Start Height (mm)"
+        '
+        'lblzMax
+        '
+        Me.lblzMax.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblzMax.AutoEllipsis = True
+        Me.lblzMax.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblzMax.Location = New System.Drawing.Point(2, 119)
+        Me.lblzMax.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblzMax.Name = "lblzMax"
+        Me.lblzMax.Size = New System.Drawing.Size(124, 21)
+        Me.lblzMax.TabIndex = 41
+        Me.lblzMax.Text = "End Height (mm)"
         '
         'Panel1
         '
@@ -301,8 +301,8 @@ Partial Class ctlLayer
     Friend WithEvents txtMaterial As System.Windows.Forms.TextBox
     Friend WithEvents cboType As System.Windows.Forms.ComboBox
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents lblzMax As System.Windows.Forms.Label
     Friend WithEvents lblzMin As System.Windows.Forms.Label
+    Friend WithEvents lblzMax As System.Windows.Forms.Label
     Friend WithEvents txtzMax As System.Windows.Forms.TextBox
     Friend WithEvents txtzMin As System.Windows.Forms.TextBox
 

@@ -53,8 +53,8 @@ Public Class ctlLayer
         lblMaterial.Text = cwLanguage.clsLanguage.langStr(1504)
         lblHeight.Text = cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")" ' "Thickness
         lblType.Text = cwLanguage.clsLanguage.langStr(427)
-        lblzMax.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")" 'Start Height"
-        lblzMin.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")" 'End Height"
+        lblzMin.Text = cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")" 'Start Height"
+        lblzMax.Text = cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")" 'End Height"
 
         Dim strName() As String
         ReDim strName(2)
@@ -71,8 +71,8 @@ Public Class ctlLayer
         ToolTip1.SetToolTip(lblMaterial, cwLanguage.clsLanguage.langStr(1504))
         ToolTip1.SetToolTip(lblHeight, cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")")
         ToolTip1.SetToolTip(lblType, cwLanguage.clsLanguage.langStr(427))
-        ToolTip1.SetToolTip(lblzMax, cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")")
-        ToolTip1.SetToolTip(lblzMin, cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")")
+        ToolTip1.SetToolTip(lblzMin, cwLanguage.clsLanguage.langStr(1522) & " (" & strUnits & ")")
+        ToolTip1.SetToolTip(lblzMax, cwLanguage.clsLanguage.langStr(1523) & " (" & strUnits & ")")
 
         ToolTip1.SetToolTip(picAccept, cwLanguage.clsLanguage.langStr(937))
         ToolTip1.SetToolTip(picReject, cwLanguage.clsLanguage.langStr(938))
