@@ -197,17 +197,8 @@ Public Class ctlHole
             Else
                 lblDiameter.Enabled = True
             End If
-            'X,Y,D Info
-            Select Case clsOptions.Instance.DisplayUnits
-                Case 1
-                    strUnits = cwLanguage.clsLanguage.langStr(1015)
-                    ConvFactor = UnitsThou
-                Case Else
-                    strUnits = cwLanguage.clsLanguage.langStr(1014)
-                    ConvFactor = UnitsMM
-            End Select
-            ' Labels, tooltips and combo entries again, because the units option may have changed
-            ' since construction; ShowInfo then selects the combo entries.
+            ' Units, labels, tooltips and combo entries again, because the units option may have
+            ' changed since construction; ShowInfo then selects the combo entries.
             TranslateForm()
             ShowInfo()
             Verify = True

@@ -122,17 +122,8 @@ Public Class ctlLayer
             ' the controls go to the shared layer, not to this copy.
             objLocalLayer = objRevisionIn.objECAD.Layers(layerNo).CopyOf
 
-            Select Case cwOPTDEF.clsOptions.Instance.DisplayUnits
-                Case 1
-                    strUnits = cwLanguage.clsLanguage.langStr(1015)
-                    ConvFactor = UnitsThou
-                Case Else
-                    strUnits = cwLanguage.clsLanguage.langStr(1014)
-                    ConvFactor = UnitsMM
-            End Select
-            lblHeight.Text = cwLanguage.clsLanguage.langStr(406) & " (" & strUnits & ")"
-            ' The other labels, tooltips and type entries follow the units too; the type entry is
-            ' selected below.
+            ' Units, labels, tooltips and type entries again, because the units option may have
+            ' changed since construction; the type entry is selected below.
             TranslateForm()
 
             txtName.Text = objLocalLayer.name
@@ -280,7 +271,7 @@ Public Class ctlLayer
 
     Private Sub txtNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' This will prevent any entry that is not a number or the backspace character.
-        If Not (Char.IsNumber(e.KeyChar) Or e.KeyChar.GetHashCode = 524296) Then e.Handled = True
+        If Not (Char.IsNumber(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then e.Handled = True
 
     End Sub
 

@@ -206,17 +206,8 @@ ErrorHandler:
         cboSide.Visible = True
         lblSide.Visible = True
 
-        ' Select the proper units set in the options
-        Select Case cwOPTDEF.clsOptions.Instance.DisplayUnits
-            Case 1 ' Inches
-                strUnits = cwLanguage.clsLanguage.langStr(1015)
-                ConvFactor = UnitsThou
-            Case Else ' Metric or anything else defaults to Metric
-                strUnits = cwLanguage.clsLanguage.langStr(1014)
-                ConvFactor = UnitsMM
-        End Select
-        ' Labels, tooltips and combo entries again, because the units option may have changed
-        ' since construction; the entries are selected below.
+        ' Units, labels, tooltips and combo entries again, because the units option may have
+        ' changed since construction; the entries are selected below.
         TranslateForm()
 
         ' Load the keepout name
