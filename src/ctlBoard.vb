@@ -355,9 +355,8 @@ Public Class ctlBoard
                                 ByVal DisplayMode As Byte) As Boolean
 
         Try
-            ' Parsed as (isDirty = True) = False, i.e. Not isDirty. Nothing changed means nothing
-            ' to ask.
-            If isDirty = True = False Then
+            ' Nothing changed means nothing to ask.
+            If Not isDirty Then
                 Return True
             End If
 

@@ -212,7 +212,7 @@ Public Class ctlHole
         Try
             If DirtyFlag Then
                 ' Only No discards the edits. Yes keeps what is already written into objHole.
-                If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = vbNo Then
+                If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
                     objHole = objLocalHole.CopyOf
                     If lPlated Then
                         objRevision.objECAD.Boards(0).PlatedHoles(lHoleNoIn) = objHole  'new Hole
@@ -444,7 +444,7 @@ Public Class ctlHole
 
     Private Sub picReject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picReject.Click
         If DirtyFlag Then
-            If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = vbNo Then
+            If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
                 ' Puts the load-time snapshot back into the board slot; the edited object is no
                 ' longer referenced by the board.
                 objHole = objLocalHole.CopyOf

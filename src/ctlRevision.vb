@@ -70,7 +70,7 @@ Public Class ctlRevision
 
       ' An unset response date shows as an empty box instead of a formatted default date.
       If objRevision.EDMDResponseDate <> Nothing Then
-         txtResponseDate.Text = CType(objRevision.EDMDResponseDate, DateTime).ToString(System.Globalization.CultureInfo.CurrentCulture)
+         txtResponseDate.Text = objRevision.EDMDResponseDate.ToString(System.Globalization.CultureInfo.CurrentCulture)
       Else
          txtResponseDate.Text = ""
       End If

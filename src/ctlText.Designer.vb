@@ -29,8 +29,8 @@ Partial Class ctlText
         Me.lblFilter = New System.Windows.Forms.Label()
         Me.lblText = New System.Windows.Forms.Label()
         Me.lblFont = New System.Windows.Forms.Label()
-        Me.lblHoleX = New System.Windows.Forms.Label()
-        Me.lblHoleY = New System.Windows.Forms.Label()
+        Me.lblX = New System.Windows.Forms.Label()
+        Me.lblY = New System.Windows.Forms.Label()
         Me.lblHeight = New System.Windows.Forms.Label()
         Me.cboFilter = New System.Windows.Forms.ComboBox()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
@@ -151,29 +151,29 @@ Partial Class ctlText
         Me.lblFont.TabIndex = 39
         Me.lblFont.Text = "Font"
         '
-        'lblHoleX
+        'lblX
         '
-        Me.lblHoleX.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.lblX.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblHoleX.AutoEllipsis = True
-        Me.lblHoleX.Location = New System.Drawing.Point(2, 7)
-        Me.lblHoleX.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.lblHoleX.Name = "lblHoleX"
-        Me.lblHoleX.Size = New System.Drawing.Size(124, 21)
-        Me.lblHoleX.TabIndex = 40
-        Me.lblHoleX.Text = "X Value (in/1000)"
+        Me.lblX.AutoEllipsis = True
+        Me.lblX.Location = New System.Drawing.Point(2, 7)
+        Me.lblX.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblX.Name = "lblX"
+        Me.lblX.Size = New System.Drawing.Size(124, 21)
+        Me.lblX.TabIndex = 40
+        Me.lblX.Text = "X Value (in/1000)"
         '
-        'lblHoleY
+        'lblY
         '
-        Me.lblHoleY.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.lblY.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblHoleY.AutoEllipsis = True
-        Me.lblHoleY.Location = New System.Drawing.Point(2, 34)
-        Me.lblHoleY.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.lblHoleY.Name = "lblHoleY"
-        Me.lblHoleY.Size = New System.Drawing.Size(124, 21)
-        Me.lblHoleY.TabIndex = 41
-        Me.lblHoleY.Text = "Y Value (in/1000)"
+        Me.lblY.AutoEllipsis = True
+        Me.lblY.Location = New System.Drawing.Point(2, 34)
+        Me.lblY.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblY.Name = "lblY"
+        Me.lblY.Size = New System.Drawing.Size(124, 21)
+        Me.lblY.TabIndex = 41
+        Me.lblY.Text = "Y Value (in/1000)"
         '
         'lblHeight
         '
@@ -209,9 +209,9 @@ Partial Class ctlText
         'SplitContainer1.Panel1
         '
         Me.SplitContainer1.Panel1.Controls.Add(Me.Panel1)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.lblHoleX)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.lblX)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblFilter)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.lblHoleY)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.lblY)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblFont)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblText)
         Me.SplitContainer1.Panel1.Controls.Add(Me.lblHeight)
@@ -302,8 +302,8 @@ Partial Class ctlText
     Friend WithEvents lblFilter As System.Windows.Forms.Label
     Friend WithEvents lblText As System.Windows.Forms.Label
     Friend WithEvents lblFont As System.Windows.Forms.Label
-    Friend WithEvents lblHoleX As System.Windows.Forms.Label
-    Friend WithEvents lblHoleY As System.Windows.Forms.Label
+    Friend WithEvents lblX As System.Windows.Forms.Label
+    Friend WithEvents lblY As System.Windows.Forms.Label
     Friend WithEvents lblHeight As System.Windows.Forms.Label
     Friend WithEvents cboFilter As System.Windows.Forms.ComboBox
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer

@@ -57,8 +57,8 @@ Public Class ctlText
                 ConvFactor = UnitsMM
         End Select
 
-        lblHoleX.Text = cwLanguage.clsLanguage.langStr(470) & " " & "(" & strUnits & ")"
-        lblHoleY.Text = cwLanguage.clsLanguage.langStr(471) & " " & "(" & strUnits & ")"
+        lblX.Text = cwLanguage.clsLanguage.langStr(470) & " " & "(" & strUnits & ")"
+        lblY.Text = cwLanguage.clsLanguage.langStr(471) & " " & "(" & strUnits & ")"
         lblHeight.Text = cwLanguage.clsLanguage.langStr(337) & " " & "(" & strUnits & ")"
 
 
@@ -76,8 +76,8 @@ Public Class ctlText
         cboFilter.Items.Clear()
         cboFilter.Items.AddRange(aryFilterStatus)
 
-        ToolTip1.SetToolTip(lblHoleX, cwLanguage.clsLanguage.langStr(470) & " " & "(" & strUnits & ")")
-        ToolTip1.SetToolTip(lblHoleY, cwLanguage.clsLanguage.langStr(471) & " " & "(" & strUnits & ")")
+        ToolTip1.SetToolTip(lblX, cwLanguage.clsLanguage.langStr(470) & " " & "(" & strUnits & ")")
+        ToolTip1.SetToolTip(lblY, cwLanguage.clsLanguage.langStr(471) & " " & "(" & strUnits & ")")
         ToolTip1.SetToolTip(lblHeight, cwLanguage.clsLanguage.langStr(337) & " " & "(" & strUnits & ")")
 
         ToolTip1.SetToolTip(lblText, cwLanguage.clsLanguage.langStr(432))
@@ -153,8 +153,8 @@ Public Class ctlText
                     ConvFactor = UnitsMM
             End Select
 
-            lblHoleX.Text = cwLanguage.clsLanguage.langStr(470) & " " & "(" & strUnits & ")"
-            lblHoleY.Text = cwLanguage.clsLanguage.langStr(471) & " " & "(" & strUnits & ")"
+            lblX.Text = cwLanguage.clsLanguage.langStr(470) & " " & "(" & strUnits & ")"
+            lblY.Text = cwLanguage.clsLanguage.langStr(471) & " " & "(" & strUnits & ")"
             lblHeight.Text = cwLanguage.clsLanguage.langStr(337) & " " & "(" & strUnits & ")"
 
             ' Stored values are divided by ConvFactor for display. With thou units the factor is
@@ -267,10 +267,9 @@ Public Class ctlText
 
     Private Sub picReject_Click(sender As Object, e As EventArgs) Handles picReject.Click
         If isDirty Then
-            Dim sMsg As String = cwLanguage.clsLanguage.langStr(2021)
             ' Only a No answer restores the snapshot. Any other answer keeps the edits already
             ' written into the board.
-            If MessageBox.Show(sMsg, AppName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+            If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                 ' do not save
                 objRevision.objECAD.Boards(0).Notes(NoteNo) = objLocalNote.CopyOf
                 RaiseEvent Recalculated()
@@ -310,8 +309,7 @@ Public Class ctlText
             If isDirty = False Then Return True
 
             If isDirty Then
-                Dim sMsg As String = cwLanguage.clsLanguage.langStr(2021)
-                If MessageBox.Show(sMsg, AppName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                If MessageBox.Show(cwLanguage.clsLanguage.langStr(2021), AppName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                     ' do not save
                     objRevision.objECAD.Boards(0).Notes(NoteNo) = objLocalNote.CopyOf
                     RaiseEvent Recalculated()

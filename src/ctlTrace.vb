@@ -30,11 +30,11 @@ Public Class ctlTrace
 
         ' Order matters: index 0 must be the filtered-in entry and index 1 the filtered-out one,
         ' because LoadUDT and VerifyData map SelectedIndex 1 to filtered out.
-        Dim astr(1) As String
-            astr(0) = clsLanguage.langStr(423)
-            astr(1) = clsLanguage.langStr(422)
+        Dim astrFilter(1) As String
+            astrFilter(0) = clsLanguage.langStr(423)
+            astrFilter(1) = clsLanguage.langStr(422)
             cboFilter.Items.Clear()
-            cboFilter.Items.AddRange(astr)
+            cboFilter.Items.AddRange(astrFilter)
 
             ToolTip1.SetToolTip(lblTraceName, clsLanguage.langStr(459))
             ToolTip1.SetToolTip(lblFilter, clsLanguage.langStr(420))

@@ -137,12 +137,11 @@ Public Class ctlVia
                 lblHoleDiameter.Enabled = False
                 numHoleDiameter.Enabled = False
 
-                ' The loop runs to nExtrusions inclusive. The J > i test keeps i below the count,
-                ' and i < 2 limits it to the first two extrusions.
+                ' The loop runs to nExtrusions inclusive. The nExtrusions > i test keeps i below the
+                ' count, and i < 2 limits it to the first two extrusions.
                 For i As Integer = 0 To objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.nExtrusions
-                    Dim J As Integer = objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.nExtrusions
 
-                    If i < 2 And J > i Then
+                    If i < 2 And objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.nExtrusions > i Then
                         Select Case objRevision.objECAD.Boards(0).Vias(ViaNoIn).Shape.Extrusions(i).ExtrudeType
                             Case clsExtrusion.enmExtrudeType.solid
                                 ' A diameter is only meaningful for a single segment. Otherwise
@@ -306,15 +305,12 @@ Public Class ctlVia
         If Verify Then isDirty = True
     End Sub
 
-    ''' <summary>
-    ''' Handles numHoleDiameter; numDiameter is handled by the _1 handler below.
-    ''' </summary>
-    Private Sub numDiameter_ValueChanged(sender As Object, e As EventArgs) Handles numHoleDiameter.ValueChanged
+    Private Sub numHoleDiameter_ValueChanged(sender As Object, e As EventArgs) Handles numHoleDiameter.ValueChanged
         If Verify And Not objRevision Is Nothing Then VerifyData()
         If Verify Then isDirty = True
     End Sub
 
-    Private Sub numDiameter_ValueChanged_1(sender As Object, e As EventArgs) Handles numDiameter.ValueChanged
+    Private Sub numDiameter_ValueChanged(sender As Object, e As EventArgs) Handles numDiameter.ValueChanged
         If Verify And Not objRevision Is Nothing Then VerifyData()
         If Verify Then isDirty = True
     End Sub
