@@ -13,7 +13,7 @@ Public Class ctlComponent
     Private rm As Resources.ResourceManager = New Resources.ResourceManager("cwPropertiesCtl.resPropertiesCtl", _
         System.Reflection.Assembly.GetExecutingAssembly())
     Private UseNewIcons As Boolean = True
-    Private verticalSpiltActualHeight As Integer = 0
+    Private verticalSplitActualHeight As Integer = 0
     Private ConvFactor As Double
     Private Verify As Boolean = False
     Private AppName As String
@@ -341,7 +341,7 @@ Public Class ctlComponent
                 ' properties, the labels sit at 353, 380 and 407, the text boxes one pixel lower,
                 ' and the height becomes 326 + 27 + 81 = 434.
                 Dim numOfProperties As Integer = UBound(propNames) + 1
-                SplitContainerVertical.Height = top + 27 + numOfProperties * 27
+                SplitContainerVertical.Height = top + GlobalConstants.VERTICALDISTANCE + numOfProperties * GlobalConstants.VERTICALDISTANCE
 
                 ReDim lblCustomProps(numOfProperties - 1)
                 ReDim txtCustomProps(numOfProperties - 1)
@@ -349,19 +349,19 @@ Public Class ctlComponent
                     lblCustomProps(idx) = New Label
                     txtCustomProps(idx) = New TextBox
                     lblCustomProps(idx).Parent = SplitContainerVertical.Panel1
-                    lblCustomProps(idx).Left = 3
+                    lblCustomProps(idx).Left = GlobalConstants.LBLLEFTPAD
                     txtCustomProps(idx).Parent = SplitContainerVertical.Panel2
-                    txtCustomProps(idx).Left = 4
-                    lblCustomProps(idx).Top = top + 27 + idx * 27
-                    txtCustomProps(idx).Top = top + 28 + idx * 27
-                    lblCustomProps(idx).Width = Me.SplitContainerVertical.Width - 7
-                    lblCustomProps(idx).Height = 21
+                    txtCustomProps(idx).Left = GlobalConstants.TXTLEFTPAD
+                    lblCustomProps(idx).Top = top + GlobalConstants.VERTICALDISTANCE + idx * GlobalConstants.VERTICALDISTANCE
+                    txtCustomProps(idx).Top = top + 28 + idx * GlobalConstants.VERTICALDISTANCE
+                    lblCustomProps(idx).Width = Me.SplitContainerVertical.Width - GlobalConstants.HORIZONTALDISTANCE
+                    lblCustomProps(idx).Height = GlobalConstants.LBLCTRLHEIGHT
                     lblCustomProps(idx).Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
                     lblCustomProps(idx).TextAlign = ContentAlignment.MiddleLeft
                     lblCustomProps(idx).Text = propNames(idx)
                     lblCustomProps(idx).AutoEllipsis = True
                     txtCustomProps(idx).Width = Me.SplitContainerVertical.Width - Me.SplitContainerVertical.SplitterDistance - 8
-                    txtCustomProps(idx).Height = 20
+                    txtCustomProps(idx).Height = GlobalConstants.TXTCTRLHEIGHT
                     txtCustomProps(idx).Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
                     txtCustomProps(idx).Tag = propKeys(idx)
                     ' Disabled in SolidWorks mode. EnableControl skips these boxes in that mode,
@@ -375,7 +375,7 @@ Public Class ctlComponent
         End If
         ' Recorded on every call, before SetCustomPropertyControlsInRightPanel adds any rows.
         ' ResetVerticalSplitContainerHeight returns to this height.
-        verticalSpiltActualHeight = Me.SplitContainerVertical.Height
+        verticalSplitActualHeight = Me.SplitContainerVertical.Height
 
     End Sub
 
@@ -520,7 +520,6 @@ Public Class ctlComponent
         txtPartNumber.Text = ""
         txtDeviceClass.Text = ""
         txtFilename.Text = ""
-        txtFilename.Text = ""
         cbConfigs.Items.Clear()
         ' This parenthesised langStr(340) entry stands for no configuration. UpdateComponentObject
         ' and DisplayBitmapPreview recognise exactly this text, so every place that builds it must
@@ -624,7 +623,7 @@ Public Class ctlComponent
     End Function
 
     Public Function IsDirtyFlag() As Boolean
-        Dim PartNumberDefaultText As String = String.Empty
+        Dim RefDesPrefixDefaultText As String = String.Empty
         ' There is nothing to compare before ShowComponent has run, or after accept or reject has
         ' cleared the backup.
         If IsNothing(objCopyOfComponent) Then
@@ -655,12 +654,12 @@ Public Class ctlComponent
                 ' change.
                 If .nInstances > 0 Then
                     Dim strNumber As String = Regex.Match(objCopyOfComponent.Instances(0).RefDes, "[0-9].*").Value
-                    PartNumberDefaultText = Replace(objCopyOfComponent.Instances(0).RefDes, strNumber, "")
-                    If (PartNumberDefaultText = "") Then PartNumberDefaultText = "R"
+                    RefDesPrefixDefaultText = Replace(objCopyOfComponent.Instances(0).RefDes, strNumber, "")
+                    If (RefDesPrefixDefaultText = "") Then RefDesPrefixDefaultText = "R"
                 Else
-                    PartNumberDefaultText = "R"
+                    RefDesPrefixDefaultText = "R"
                 End If
-                If (txtRDSeed.Text <> PartNumberDefaultText) Then Return True
+                If (txtRDSeed.Text <> RefDesPrefixDefaultText) Then Return True
             End If
             Select Case cboType.SelectedIndex
                 Case 0
@@ -769,10 +768,10 @@ Public Class ctlComponent
                 ' otherwise a new one is added.
                 Dim propKey As String = ctrl.Tag.ToString()
                 If propKey <> "" Then
-                    Dim propertiesBool As Boolean
-                    Dim propertie = objComponent.GetPropertyByName(propKey, propertiesBool)
-                    If (propertiesBool) Then
-                        propertie.Value = ctrl.Text
+                    Dim propFound As Boolean
+                    Dim prop = objComponent.GetPropertyByName(propKey, propFound)
+                    If (propFound) Then
+                        prop.Value = ctrl.Text
                     Else
                         objComponent.AddProperty(propKey, ctrl.Text)
                     End If
@@ -874,7 +873,7 @@ Public Class ctlComponent
     End Sub
 
     Public Sub ResetVerticalSplitContainerHeight()
-        Me.SplitContainerVertical.Height = verticalSpiltActualHeight
+        Me.SplitContainerVertical.Height = verticalSplitActualHeight
     End Sub
 
     Public Sub SetValuesInCustomPropControl(ByVal propName As String, ByVal propVal As String)
@@ -1143,7 +1142,7 @@ Public Class ctlComponent
         End If
         txtInstances.Text = CStr(objEditedComponent.nInstances)
         Select Case objEditedComponent.Buildstatus
-            Case CWUDTDEF.clsBaseComponent.enmBuildStatus.BUILDNEW
+            Case cwUDTDEF.clsBaseComponent.enmBuildStatus.BUILDNEW
                 cboBuildStatus.SelectedIndex = 0
                 txtFilename.Text = clsLanguage.langStr(421) 'Build New Component mode
             Case Else
@@ -1182,26 +1181,24 @@ Public Class ctlComponent
         ' and device class take the first character of CADPath, or "N" when that character is a
         ' digit. With an empty CADPath all these defaults are empty.
         Dim strTempFile As String = System.IO.Path.GetFileNameWithoutExtension(objEditedComponent.CADPath)
-        Dim strTemp As String = System.IO.Path.GetFileNameWithoutExtension(objEditedComponent.CADPath)
         strTempFile = strTempFile.Replace(" ", "")
-        strTemp = strTemp.Replace(" ", "")
-        Dim strTempPn As String
+        Dim strTempPrefix As String
         If IsNumeric(Mid(objEditedComponent.CADPath, 1, 1)) Then
-            strTempPn = "N"
+            strTempPrefix = "N"
         Else
-            strTempPn = Mid(objEditedComponent.CADPath, 1, 1)
+            strTempPrefix = Mid(objEditedComponent.CADPath, 1, 1)
         End If
         If (txtPackageName.Text = "") Then
             txtPackageName.Text = strTempFile
         End If
-        If (txtPartNumber.Text = "") Then txtPartNumber.Text = strTemp
-        If (txtRDSeed.Text = "") Then txtRDSeed.Text = strTempPn
-        If (txtDeviceClass.Text = "") Then txtDeviceClass.Text = strTempPn
+        If (txtPartNumber.Text = "") Then txtPartNumber.Text = strTempFile
+        If (txtRDSeed.Text = "") Then txtRDSeed.Text = strTempPrefix
+        If (txtDeviceClass.Text = "") Then txtDeviceClass.Text = strTempPrefix
 
         'Show Configurations
         Select Case objEditedComponent.Buildstatus
             ' A build-new component shows no file or configurations, even when CADPath is set.
-            Case CWUDTDEF.clsBaseComponent.enmBuildStatus.BUILDNEW
+            Case cwUDTDEF.clsBaseComponent.enmBuildStatus.BUILDNEW
 
                 UpdatePreviewAndConfigs("", "")
             Case Else
@@ -1337,7 +1334,6 @@ Public Class ctlComponent
         Dim propKeys() As String = Nothing
         Dim propDefaultValues() As String = Nothing
         Dim propTypes() As String = Nothing
-        Dim physicalPropetiesName() As String = Nothing
         Dim objProp As cwUDTDEF.clsProperty = Nothing
         Dim propBool As Boolean = False
         clsOptions.Instance.GetThermalPropertyOptions(False, propNames, propKeys, propTags, propDefaultValues, propTypes)
@@ -1347,32 +1343,31 @@ Public Class ctlComponent
             If IO.File.Exists(objComponent.CADPath) Then
                 ' propNames, propTags and the values read back are used by the same index, so the
                 ' option lists must have the same length and order.
-                physicalPropetiesName = propTags
-                propCustomPropValues = swDocManger.clsSWDocument.Instance.GetCustomPropertiesAsString(objComponent.CADPath, physicalPropetiesName, "")
-                For idxj As Integer = 0 To propTags.Count() - 1
-                    objProp = objComponent.GetPropertyByName(propNames(idxj), propBool)
+                propCustomPropValues = swDocManger.clsSWDocument.Instance.GetCustomPropertiesAsString(objComponent.CADPath, propTags, "")
+                For idx As Integer = 0 To propTags.Count() - 1
+                    objProp = objComponent.GetPropertyByName(propNames(idx), propBool)
                     If objProp Is Nothing Then
-                        objComponent.AddProperty(propNames(idxj), propCustomPropValues(idxj))
+                        objComponent.AddProperty(propNames(idx), propCustomPropValues(idx))
                     Else
-                        objProp.Value = propCustomPropValues(idxj)
+                        objProp.Value = propCustomPropValues(idx)
                     End If
                 Next
             Else
-                For idxj As Integer = 0 To propTags.Count() - 1
+                For idx As Integer = 0 To propTags.Count() - 1
                     Dim componentId As Integer = 0
                     Dim strProp As String = ""
                     ' Database values are looked up by the numeric component ID and the 1-based
                     ' position of the property. A non-numeric ID leaves the value empty.
                     If (Integer.TryParse(objComponent.ID, componentId)) Then
                         'get the value of the property as saved in database
-                        strProp = objDatabase.GetComponentPropertiesValue(componentId, CInt(idxj + 1))
+                        strProp = objDatabase.GetComponentPropertiesValue(componentId, idx + 1)
                     End If
-                    Dim propertiesBool As Boolean
-                    Dim propertie = objComponent.GetPropertyByName(propNames(idxj), propertiesBool)
-                    If (propertie Is Nothing) Then
-                        objComponent.AddProperty(propNames(idxj), strProp)
+                    Dim propFound As Boolean
+                    Dim prop = objComponent.GetPropertyByName(propNames(idx), propFound)
+                    If (prop Is Nothing) Then
+                        objComponent.AddProperty(propNames(idx), strProp)
                     Else
-                        propertie.Value = strProp
+                        prop.Value = strProp
                     End If
                 Next
             End If
@@ -1427,15 +1422,15 @@ Public Class ctlComponent
     Private Sub ResizeOffsets()
         Try
             If (txtXOffset.Visible) Then
-                Dim Width As Integer = numHeight.Width
+                Dim boxWidth As Integer = numHeight.Width
                 ' Splits numHeight's width across three boxes. A width of 183 gives 60 each, with
                 ' Y at 65 and Z at 127, so Z ends at 187 just as numHeight does. Widths of 5 or
                 ' less are ignored.
-                Width = CInt(Width / 3.0) - 1
-                If Width > 5 Then
-                    txtXOffset.Width = Width
-                    txtYOffset.Width = Width
-                    txtZOffset.Width = Width
+                boxWidth = CInt(boxWidth / 3.0) - 1
+                If boxWidth > 5 Then
+                    txtXOffset.Width = boxWidth
+                    txtYOffset.Width = boxWidth
+                    txtZOffset.Width = boxWidth
                     txtYOffset.Left = txtXOffset.Width + 5
                     txtZOffset.Left = txtXOffset.Width * 2 + 7
                 End If
